@@ -1,0 +1,50 @@
+Imports System.Windows.Forms
+
+' Shared set-up for the tests: a registry of their own, set up as the installer leaves it, and a
+' watcher that answers the program's message boxes and keeps what they said.
+Public Module TestEnvironment
+    Public ReadOnly RegistryFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "excel2010-tests-" & Process.GetCurrentProcess().Id)
+    Public ReadOnly Messages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.Yes
+    Private WithEvents Watcher As Timer
+
+    Sub New()
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", RegistryFolder)
+    End Sub
+
+    ' The installer's key, as the setup stand-in creates it.
+    Public Sub Install()
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LORVONEX\MOS\Excel2010").Close()
+    End Sub
+
+    Public Sub Uninstall()
+        Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("Software\LORVONEX\MOS\Excel2010", False)
+    End Sub
+
+    ' Starts the program as frmMenu's Load does, with the key in place.
+    Public Sub StartProgram()
+        Install()
+        WatchDialogs()
+        Dim Started As Boolean = basMain.Main()
+        Assert.True(Started, String.Join("|", Messages) & " proc=" & Process.GetCurrentProcess().ProcessName)
+    End Sub
+
+    Public Sub WatchDialogs()
+        Messages.Clear()
+        If Watcher Is Nothing Then Watcher = New Timer With {.Interval = 100, .Enabled = True}
+    End Sub
+
+    Private Sub Watcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Watcher.Tick
+        For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Dialog.GetType().Name <> "MessageBoxForm" Then Continue For
+            Dim TextField = Dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Messages.Add(CStr(TextField.GetValue(Dialog)))
+            Dialog.DialogResult = Answer
+        Next
+    End Sub
+
+    ' Lets the timers of the program and of the watcher run.
+    Public Sub Pump(ByVal Seconds As Double)
+        MOSCommon.MOSCommon.WaitSecond(Seconds)
+    End Sub
+End Module
