@@ -29,6 +29,27 @@ Public Module TestEnvironment
         Assert.True(Started, String.Join("|", Messages) & " proc=" & Process.GetCurrentProcess().ProcessName)
     End Sub
 
+    ' Starts the program as a user does: the menu opens and its Load runs Main.
+    Public Sub StartMenu()
+        Install()
+        WatchDialogs()
+        Global.EXCEL2010.My.MyProject.Forms.frmMenu.Show()
+        Pump(0.2)
+    End Sub
+
+    ' Puts e01-17's answer into the open workbook: D9 holds the IF formula and shows \0, the cells
+    ' around it are empty.
+    Public Sub AnswerE0117()
+        Dim Sheet As Object = ExcelControl.MyApp.Worksheets(1)
+        For Row As Integer = 8 To 10
+            For Column As Integer = 3 To 5
+                Sheet.Cells(Row, Column).Formula = ""
+            Next
+        Next
+        Sheet.Range("D9").Formula = "=IF(D7>=10000,0,600)"
+        Sheet.Range("D9").Text = "\0"
+    End Sub
+
     Public Sub WatchDialogs()
         Messages.Clear()
         If Watcher Is Nothing Then Watcher = New Timer With {.Interval = 100, .Enabled = True}
@@ -41,6 +62,12 @@ Public Module TestEnvironment
             Messages.Add(CStr(TextField.GetValue(Dialog)))
             Dialog.DialogResult = Answer
         Next
+    End Sub
+
+    ' Xvfb has no window manager to activate a form that is shown; this raises its Activated as
+    ' one would.
+    Public Sub Activated(ByVal Shown As Form)
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Shown, {EventArgs.Empty})
     End Sub
 
     ' Lets the timers of the program and of the watcher run.
