@@ -35,3 +35,55 @@ Public Class MockTestTests
         Assert.True(Menu.Visible)
     End Sub
 End Class
+
+Public Class TimeUpTests
+    ' Runs the countdown down to its last second.
+    Private Sub RunOutOfTime(ByVal Panel As frmQuestion)
+        GetType(frmQuestion).GetField("RemainTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Panel, TimeSpan.FromSeconds(1))
+        Pump(1.5)
+    End Sub
+
+    <Fact>
+    Public Sub TimeUpScoresTheCurrentQuestionWrong()
+        StartMenu()
+        Dim Panel = Global.EXCEL2010.My.MyProject.Forms.frmQuestion
+        Dim TimeUp = Global.EXCEL2010.My.MyProject.Forms.frmTimeUp
+        Global.EXCEL2010.My.MyProject.Forms.frmMenu.cmdTest2.PerformClick()
+        Panel.cmdSaiten.PerformClick()
+        RunOutOfTime(Panel)
+        Assert.False(Panel.Visible)
+        Assert.True(TimeUp.Visible)
+
+        TimeUp.cmdNext.PerformClick()
+        Dim Report = Global.EXCEL2010.My.MyProject.Forms.frmTotalScore
+        Assert.True(Report.Visible)
+        Assert.Equal(1, CInt(HistoryInfo(1).ChapterNo))
+        Assert.False(HistoryInfo(1).ScoreInfo(1).Correct)
+        Assert.True(HistoryInfo(1).ScoreInfo(1).DateTime.Year > 2000)
+        Assert.Equal(CDate("00:50:00"), HistoryInfo(1).TotalTime)
+        Report.cmdClose.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub TimeUpContinuesOnceThenTheTestEndsEarly()
+        StartMenu()
+        Dim Panel = Global.EXCEL2010.My.MyProject.Forms.frmQuestion
+        Dim TimeUp = Global.EXCEL2010.My.MyProject.Forms.frmTimeUp
+        Global.EXCEL2010.My.MyProject.Forms.frmMenu.cmdTest3.PerformClick()
+        RunOutOfTime(Panel)
+        ' Continue asks the same question again, with no second time-up.
+        TimeUp.cmdContinue.PerformClick()
+        Assert.False(TimeUp.Visible)
+        Assert.True(Panel.Visible)
+        Assert.Equal(0, CInt(QuestionNoNow))
+        Assert.False(Panel.Timer1.Enabled)
+
+        Panel.cmdEnd.PerformClick()
+        Assert.Contains("試験を終了しますか？", Messages)
+        Dim Report = Global.EXCEL2010.My.MyProject.Forms.frmTotalScore
+        Assert.True(Report.Visible)
+        Assert.Equal(2, CInt(HistoryInfo(1).ChapterNo))
+        Assert.False(HistoryInfo(1).ScoreInfo(0).Correct)
+        Report.cmdClose.PerformClick()
+    End Sub
+End Class
