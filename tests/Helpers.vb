@@ -31,6 +31,11 @@ Public Module TestEnvironment
 
     ' Starts the program as a user does: the menu opens and its Load runs Main.
     Public Sub StartMenu()
+        ' What an earlier test left open is put away.
+        For Each Shown As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Shown.Hide()
+        Next
+        Global.EXCEL2010.My.MyProject.Forms.frmMenu = Nothing
         Install()
         WatchDialogs()
         Global.EXCEL2010.My.MyProject.Forms.frmMenu.Show()
