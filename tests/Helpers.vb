@@ -75,6 +75,11 @@ Public Module TestEnvironment
         GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Shown, {EventArgs.Empty})
     End Sub
 
+    ' A click on a control that has no PerformClick, such as a label.
+    Public Sub Click(ByVal Clicked As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Clicked, {EventArgs.Empty})
+    End Sub
+
     ' Lets the timers of the program and of the watcher run.
     Public Sub Pump(ByVal Seconds As Double)
         MOSCommon.MOSCommon.WaitSecond(Seconds)
