@@ -72,7 +72,7 @@ Module basAppFunc
 		
 		' The first movie file's name serves as the marker that the directory holds the movies.
 		SfnFolder = GetFolderPath(55) & "\" & HDDMoviePathStr & "\" & ProductDirStr
-		If System.IO.File.Exists(SfnFolder & "\" & ExcelControl.GetHelpMovieName(1, 1)) Then
+		If System.IO.File.Exists(SfnFolder & "\" & ExcelControl.GetHelpMovieName(0, 0)) Then
 			SearchMovieHDDDir = SfnFolder
 		Else
 			SearchMovieHDDDir = ""
@@ -97,7 +97,7 @@ Module basAppFunc
 		For	Each Drv In Drvs
 			If Drv.IsReady And (Drv.DriveType = System.IO.DriveType.CDRom Or Drv.DriveType = System.IO.DriveType.Removable) Then
 				MovieSfnPath_Renamed = Drv.RootDirectory.ToString() & CDROMMoviePathStr & "\" & ProductDirStr
-				If System.IO.File.Exists(MovieSfnPath_Renamed & "\" & ExcelControl.GetHelpMovieName(1, 1)) Then
+				If System.IO.File.Exists(MovieSfnPath_Renamed & "\" & ExcelControl.GetHelpMovieName(0, 0)) Then
 					SearchMovieDROMDir = MovieSfnPath_Renamed
 					Exit Function
 				End If

@@ -76,9 +76,32 @@ Public Module TestEnvironment
     End Sub
 
     ' A click on a control that has no PerformClick, such as a label.
-    Public Sub Click(ByVal Clicked As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Clicked, {EventArgs.Empty})
+    Public Sub Click(ByVal Clicked As Control, Optional ByVal Args As EventArgs = Nothing)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Clicked, {If(Args, EventArgs.Empty)})
     End Sub
+
+    Private Declare Function dup Lib "libc" (ByVal fd As Integer) As Integer
+    Private Declare Function dup2 Lib "libc" (ByVal oldfd As Integer, ByVal newfd As Integer) As Integer
+    Private Declare Function open Lib "libc" (ByVal path As String, ByVal flags As Integer, ByVal mode As Integer) As Integer
+    Private Declare Function close Lib "libc" (ByVal fd As Integer) As Integer
+
+    ' What native code (the Windows stand-in, or a program started meanwhile) writes to the file
+    ' descriptor while the action runs and for a while after it.
+    Public Function NativeOutput(ByVal Descriptor As Integer, ByVal Action As Action, Optional ByVal Seconds As Double = 0) As String
+        Dim Captured As String = IO.Path.GetTempFileName()
+        Dim Saved As Integer = dup(Descriptor)
+        Dim Target As Integer = open(Captured, 1 Or 512, 0)
+        dup2(Target, Descriptor)
+        close(Target)
+        Try
+            Action()
+            Pump(Seconds)
+        Finally
+            dup2(Saved, Descriptor)
+            close(Saved)
+        End Try
+        Return IO.File.ReadAllText(Captured)
+    End Function
 
     ' Lets the timers of the program and of the watcher run.
     Public Sub Pump(ByVal Seconds As Double)
