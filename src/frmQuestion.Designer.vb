@@ -45,27 +45,27 @@ Partial Class frmQuestion
 		Me.txtQuestion.Name = "txtQuestion"
 		Me.txtQuestion.ReadOnly = True
 		Me.txtQuestion.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-		Me.txtQuestion.Size = New System.Drawing.Size(760, 134)
+		Me.txtQuestion.Size = New System.Drawing.Size(600, 134)
 		Me.txtQuestion.TabIndex = 0
 		Me.txtQuestion.TabStop = False
 		'
 		'lblQuestionNo
 		'
-		Me.lblQuestionNo.Location = New System.Drawing.Point(780, 8)
+		Me.lblQuestionNo.Location = New System.Drawing.Point(620, 8)
 		Me.lblQuestionNo.Name = "lblQuestionNo"
 		Me.lblQuestionNo.Size = New System.Drawing.Size(150, 20)
 		Me.lblQuestionNo.TabIndex = 1
 		'
 		'lblTime
 		'
-		Me.lblTime.Location = New System.Drawing.Point(780, 32)
+		Me.lblTime.Location = New System.Drawing.Point(620, 32)
 		Me.lblTime.Name = "lblTime"
 		Me.lblTime.Size = New System.Drawing.Size(150, 20)
 		Me.lblTime.TabIndex = 2
 		'
 		'cmdSaiten
 		'
-		Me.cmdSaiten.Location = New System.Drawing.Point(780, 60)
+		Me.cmdSaiten.Location = New System.Drawing.Point(620, 60)
 		Me.cmdSaiten.Name = "cmdSaiten"
 		Me.cmdSaiten.Size = New System.Drawing.Size(72, 36)
 		Me.cmdSaiten.TabIndex = 3
@@ -73,7 +73,7 @@ Partial Class frmQuestion
 		'
 		'cmdSkip
 		'
-		Me.cmdSkip.Location = New System.Drawing.Point(858, 60)
+		Me.cmdSkip.Location = New System.Drawing.Point(698, 60)
 		Me.cmdSkip.Name = "cmdSkip"
 		Me.cmdSkip.Size = New System.Drawing.Size(72, 36)
 		Me.cmdSkip.TabIndex = 4
@@ -81,7 +81,7 @@ Partial Class frmQuestion
 		'
 		'cmdEnd
 		'
-		Me.cmdEnd.Location = New System.Drawing.Point(858, 104)
+		Me.cmdEnd.Location = New System.Drawing.Point(854, 60)
 		Me.cmdEnd.Name = "cmdEnd"
 		Me.cmdEnd.Size = New System.Drawing.Size(72, 36)
 		Me.cmdEnd.TabIndex = 6
@@ -89,7 +89,7 @@ Partial Class frmQuestion
 		'
 		'cmdHint
 		'
-		Me.cmdHint.Location = New System.Drawing.Point(780, 104)
+		Me.cmdHint.Location = New System.Drawing.Point(776, 60)
 		Me.cmdHint.Name = "cmdHint"
 		Me.cmdHint.Size = New System.Drawing.Size(72, 36)
 		Me.cmdHint.TabIndex = 5
