@@ -56,7 +56,8 @@ Partial Class frmSkillAnswer
 		Me.MaximizeBox = False
 		Me.MinimizeBox = False
 		Me.Name = "frmSkillAnswer"
-		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+		Me.Location = New System.Drawing.Point(3, 22)
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
 		Me.Text = "分析"
 		Me.ResumeLayout(False)
 
