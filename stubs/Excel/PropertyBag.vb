@@ -17,13 +17,14 @@ Namespace Microsoft.Office.Interop.Excel
         ' The member name this bag was read under; a collection gives its items the type below.
         Friend Kind As String = ""
 
-        ' Members whose arguments are a cell address rather than an item of a collection.
-        Private Shared ReadOnly AddressMembers As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"Range", "Cells", "Columns", "Rows"}
+        ' Members whose arguments pick cells rather than an item of a collection.
+        Private Shared ReadOnly AddressMembers As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"Range", "Cells", "Columns", "Rows", "Find", "FindNext"}
 
         ' The class of a child read under a member name.
         Private Shared ReadOnly MemberTypes As New Dictionary(Of String, Type)(StringComparer.OrdinalIgnoreCase) From {
             {"Range", GetType(Range)}, {"Cells", GetType(Range)}, {"Columns", GetType(Range)}, {"Rows", GetType(Range)},
             {"EntireColumn", GetType(Range)}, {"EntireRow", GetType(Range)}, {"RefersToRange", GetType(Range)},
+            {"Find", GetType(Range)}, {"FindNext", GetType(Range)},
             {"Font", GetType(Font)}, {"PageSetup", GetType(PageSetup)}, {"PictureFormat", GetType(PictureFormat)},
             {"Chart", GetType(Chart)}, {"Borders", GetType(Borders)}, {"Validation", GetType(Validation)},
             {"ActiveWindow", GetType(Window)}, {"ActiveSheet", GetType(Worksheet)}, {"Styles", GetType(Styles)}}
