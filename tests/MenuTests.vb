@@ -84,6 +84,7 @@ Public Class MenuTests
         Menu.cmdExit.PerformClick()
         Assert.Null(ExcelControl.MyApp)
         Assert.Equal("ui", IO.File.ReadAllText(ExcelControl.OfficeUIFile))
+        IO.File.Delete(ExcelControl.OfficeUIFile)
 
         ' A new start reads the results back and lists the test first.
         For i As Integer = 0 To 10
