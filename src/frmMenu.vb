@@ -155,10 +155,6 @@ Friend Class frmMenu
 		Me.Visible = False
 	End Sub
 
-	Private Sub lstHistory_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstHistory.DoubleClick
-		Call cmdHistory_Click(lstHistory, eventArgs)
-	End Sub
-
 	' 使い方
 	Private Sub cmdHowTo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHowTo.Click
 		On Error GoTo ErrHandle
