@@ -3,8 +3,10 @@ Option Explicit On
 Friend Class frmQuestion
 	Inherits System.Windows.Forms.Form
 
+	' 試験時間(50分)
+	Private Shared ReadOnly TestTime As TimeSpan = CDate(REMAIN_TIME).TimeOfDay
 	' 試験の残り時間。一回の試験の問題をまたいで数える
-	Private RemainTime As TimeSpan = CDate(REMAIN_TIME).TimeOfDay
+	Private RemainTime As TimeSpan = TestTime
 	' タイムアップを一度表示したか
 	Private TimeUpShown As Boolean
 
@@ -18,7 +20,7 @@ Friend Class frmQuestion
 	' 試験の時間を最初に戻す
 	Public Sub Hourglass_Reset()
 		Timer1.Enabled = False
-		RemainTime = CDate(REMAIN_TIME).TimeOfDay
+		RemainTime = TestTime
 		TimeUpShown = False
 	End Sub
 
@@ -42,7 +44,7 @@ Friend Class frmQuestion
 	' 時間を止め、かかった時間を成績に入れる
 	Public Sub Hourglass_Stop()
 		Timer1.Enabled = False
-		HistoryInfo(0).TotalTime = New Date((CDate(REMAIN_TIME).TimeOfDay - RemainTime).Ticks)
+		HistoryInfo(0).TotalTime = New Date((TestTime - RemainTime).Ticks)
 	End Sub
 
 	Private Sub DispRemainTime()
