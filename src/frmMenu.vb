@@ -31,11 +31,8 @@ Friend Class frmMenu
 		For i = 1 To MAX_HISTORY
 			With HistoryInfo(i)
 				If .TestDate.Year > 2000 Then
-					If .Randum = 1 Then
-						lstHistory.Items.Add(New HistoryItem(i, Format(.TestDate, "yyyy/MM/dd HH:mm") & "  " & My.Resources.RANDUMCOURCE & "  " & .TotalScore & "点"))
-					Else
-						lstHistory.Items.Add(New HistoryItem(i, Format(.TestDate, "yyyy/MM/dd HH:mm") & "  第" & StrConv(.ChapterNo + 1, VbStrConv.Wide) & "回  " & .TotalScore & "点"))
-					End If
+					Dim Course As String = If(.Randum = 1, My.Resources.RANDUMCOURCE, "第" & StrConv(.ChapterNo + 1, VbStrConv.Wide) & "回")
+					lstHistory.Items.Add(New HistoryItem(i, Format(.TestDate, "yyyy/MM/dd HH:mm") & "  " & Course & "  " & .TotalScore & "点"))
 				End If
 			End With
 		Next

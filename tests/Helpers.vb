@@ -25,8 +25,7 @@ Public Module TestEnvironment
     Public Sub StartProgram()
         Install()
         WatchDialogs()
-        Dim Started As Boolean = basMain.Main()
-        Assert.True(Started, String.Join("|", Messages) & " proc=" & Process.GetCurrentProcess().ProcessName)
+        Assert.True(basMain.Main(), String.Join("|", Messages))
     End Sub
 
     ' Starts the program as a user does: the menu opens and its Load runs Main.
