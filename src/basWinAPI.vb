@@ -41,6 +41,7 @@ Module basWinAPI
     Public Const ERROR_SUCCESS_Renamed As Integer = 0
     Public Const REG_ERROR_SUCCESS As Integer = 0
 
+    Public Const HH_DISPLAY_TOPIC As Integer = &H0
     Public Const HH_HELP_CONTEXT As Integer = &HF
     Public Const HH_CLOSE_ALL As Integer = &H12
 

@@ -18,7 +18,7 @@ Friend Class frmMenu
 		If Me.Visible Then Call DispHistory()
 	End Sub
 
-	Private Sub frmMenu_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+	Private Sub frmMenu_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 		If Ending Then Exit Sub
 		Ending = True
 		Call Program_End()
@@ -154,11 +154,7 @@ Friend Class frmMenu
 
 	' 使い方
 	Private Sub cmdHowTo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHowTo.Click
-		On Error GoTo ErrHandle
-		Process.Start(InstallDir & HOW_TO)
-		Exit Sub
-ErrHandle:
-		Call MsgBoxError(HOW_TO & "を開けませんでした。")
+		If 0 = HtmlHelp(Me.Handle.ToInt32, InstallDir & HOW_TO, HH_DISPLAY_TOPIC, 0) Then Call MsgBoxError(HOW_TO & "を開けませんでした。")
 	End Sub
 
 	Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click

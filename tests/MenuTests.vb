@@ -70,6 +70,22 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub HowToOpensItsHelpFile()
+        StartMenu()
+        Dim Help As String = IO.Path.Combine(Global.EXCEL2010.My.MyProject.Application.Info.DirectoryPath, HOW_TO)
+        IO.File.Delete(Help)
+        Dim Said As String = NativeOutput(2, Sub() Menu.cmdHowTo.PerformClick())
+        Assert.Contains(HOW_TO & " command=0 context=0", Said)
+        Assert.Contains(HOW_TO & "を開けませんでした。", Messages)
+
+        IO.File.WriteAllText(Help, "")
+        Messages.Clear()
+        Menu.cmdHowTo.PerformClick()
+        Assert.Empty(Messages)
+        IO.File.Delete(Help)
+    End Sub
+
+    <Fact>
     Public Sub ResultsAreKeptAcrossAnExitAndAStart()
         Dim OfficeFolder As String = MOSCommon.MOSCommon.GetFolderPath(28) & "\Microsoft\OFFICE"
         IO.Directory.CreateDirectory(OfficeFolder)
@@ -81,7 +97,25 @@ Public Class MenuTests
         Dim Score As Short = HistoryInfo(1).TotalScore
         Global.EXCEL2010.My.MyProject.Forms.frmTotalScore.cmdClose.PerformClick()
 
-        Menu.cmdExit.PerformClick()
+        ' 終了 is clicked from the program's running message loop, which must then end.
+        Dim TimedOut As Boolean
+        Dim ClickExit As New System.Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+        Dim Limit As New System.Windows.Forms.Timer With {.Interval = 10000, .Enabled = True}
+        AddHandler ClickExit.Tick, Sub()
+                                       ClickExit.Enabled = False
+                                       Menu.cmdExit.PerformClick()
+                                   End Sub
+        Dim Program As New System.Windows.Forms.ApplicationContext(Menu)
+        AddHandler Limit.Tick, Sub()
+                                   TimedOut = True
+                                   ' Mono posts the quit to the main form's window, which is gone by then.
+                                   Program.MainForm = Nothing
+                                   System.Windows.Forms.Application.ExitThread()
+                               End Sub
+        System.Windows.Forms.Application.Run(Program)
+        ClickExit.Dispose()
+        Limit.Dispose()
+        Assert.False(TimedOut)
         Assert.Null(ExcelControl.MyApp)
         Assert.Equal("ui", IO.File.ReadAllText(ExcelControl.OfficeUIFile))
         IO.File.Delete(ExcelControl.OfficeUIFile)
