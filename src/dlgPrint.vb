@@ -42,6 +42,12 @@ Friend Class dlgPrint
 		Dim Area As System.Drawing.Rectangle = e.MarginBounds
 		Using Report As New System.Drawing.Bitmap(frmTotalScore.Width, frmTotalScore.Height)
 			frmTotalScore.DrawToBitmap(Report, New System.Drawing.Rectangle(0, 0, Report.Width, Report.Height))
+			' Mono draws the form without its controls: they follow, back to front
+			For i As Integer = frmTotalScore.Controls.Count - 1 To 0 Step -1
+				With frmTotalScore.Controls(i)
+					If .Visible Then .DrawToBitmap(Report, .Bounds)
+				End With
+			Next
 			Dim Scale As Single = Math.Min(Area.Width / Report.Width, (Area.Height - 40) / Report.Height)
 			e.Graphics.DrawImage(Report, Area.Left, Area.Top + 40, Report.Width * Scale, Report.Height * Scale)
 		End Using

@@ -74,10 +74,13 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub ThePageHoldsTheName()
+    Public Sub ThePageHoldsTheReportAndTheName()
         StartProgram()
         Dim Dialog = Global.EXCEL2010.My.MyProject.Forms.dlgPrint
-        Global.EXCEL2010.My.MyProject.Forms.frmTotalScore.HistoryIndex = 1
+        Dim Report = Global.EXCEL2010.My.MyProject.Forms.frmTotalScore
+        Report.HistoryIndex = 1
+        Report.Show()
+        Activated(Report)
         Dim Pages As New List(Of Drawing.Bitmap)
         For Each Name As String In {"", "山田花子"}
             DF_HikenHinterName = Name
@@ -91,5 +94,12 @@ Public Class PrintTests
         ' Only the name line differs between the two pages.
         Dim NameLine = Enumerable.Range(140, 200).Where(Function(x) Pages(0).GetPixel(x, 60) <> Pages(1).GetPixel(x, 60)).Count()
         Assert.True(NameLine > 0)
+
+        ' The verdict is on the page, where the report shows it below the name line.
+        Dim Scale As Double = Math.Min(750 / Report.Width, 960 / Report.Height)
+        Dim Verdict As Drawing.Rectangle = Report.lblHantei.Bounds
+        Dim Inked = Enumerable.Range(CInt(50 + Verdict.Left * Scale), CInt(Verdict.Width * Scale)).Sum(Function(x) Enumerable.Range(CInt(90 + Verdict.Top * Scale), CInt(Verdict.Height * Scale)).Count(Function(y) Pages(1).GetPixel(x, y).R < 128))
+        Assert.True(Inked > 0)
+        Report.Hide()
     End Sub
 End Class
