@@ -642,13 +642,14 @@ Module Answer1
         Q1 = True
         '
         ActiveSheet = MyApp.Worksheets("売上一覧")
-        MyName = CObj("")
+        MyName = Nothing
         For Each mn As Excel.Name In MyApp.Workbooks(1).Names
             MyName = mn
             If MyName.Name = "地区別集計" Then
                 Exit For
             End If
         Next
+        If MyName.Name <> "地区別集計" Then Q1 = False
         '
         If MyName.RefersToRange.Interior.ColorIndex <> 40 Then Q1 = False
         ' The fill of the named range must carry a tint of about 0.6 on theme colour 10.
@@ -677,7 +678,7 @@ Module Answer1
         End If
         Dim Index As Integer
         For Index = 33 To 36
-            If ActiveSheet.Cells(8, Index).Hyperlinks.Count <> 0 Then Q2 = False
+            If ActiveSheet.Cells(Index, 8).Hyperlinks.Count <> 0 Then Q2 = False
         Next
         If ActiveSheet.Range("G33").Hyperlinks.Count <> 0 Then Q2 = False
         If ActiveSheet.Range("G35").Hyperlinks.Count <> 0 Then Q2 = False
@@ -842,7 +843,7 @@ Module Answer1
         ' This spot-checks the header row and sample rows after the sort. A row whose search
         ' string is empty is skipped.
         Row = 3
-        While Row <= 32
+        While Row <= 75
             SearchChar = ""
             Select Case Row
                 Case 3

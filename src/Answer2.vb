@@ -499,10 +499,10 @@ Module Answer2
 
         Q2 = True
         ws = ExcelControl.MyApp.Worksheets("4月")
-        ' Every cell of C3:D16 needs both rules; a cell with none fails the part.
+        ' Every cell of C3:D16 needs both rules; a cell with fewer fails the part.
         For mRow = 3 To 16
             For mCol = 3 To 4
-                If ws.Cells(mRow, mCol).FormatConditions.Count > 0 Then
+                If ws.Cells(mRow, mCol).FormatConditions.Count > 1 Then
                     ' The rule whose Formula1 contains "400" is taken as the first rule, whatever
                     ' its position in the collection. The index is above 0 because Formula1 begins
                     ' with "=".
@@ -685,7 +685,7 @@ Module Answer2
         Q1 = False
 
         If ExcelControl.MyApp.Worksheets(1).Range("I5").Formula = "=IF(H5>=E5,""好調"",""不振"")" Then Q1 = True
-        If ExcelControl.MyApp.Worksheets(1).Range("I5").Formula = "=IF(E5<=H5,""不振"",""好調"")" Then Q1 = True
+        If ExcelControl.MyApp.Worksheets(1).Range("I5").Formula = "=IF(E5<=H5,""好調"",""不振"")" Then Q1 = True
 
         ' The top border weight of I5 must match I6, so the border must survive entering the
         ' formula.

@@ -56,7 +56,7 @@ Partial Module Answer3
     '問題３−１２チェック
     Private Function CheckQ312() As Boolean
         On Error Resume Next
-        Dim objName As Microsoft.Office.Interop.Excel.Name = ""
+        Dim objName As Microsoft.Office.Interop.Excel.Name = Nothing
 
         Q1 = True
         With MyApp.Worksheets(1)
@@ -65,7 +65,8 @@ Partial Module Answer3
                 For Each objName In MyApp.Workbooks(1).Names
                     If objName.Name = "売上_5月" Then Exit For
                 Next
-                If IsNothing(MyApp.Worksheets(1).PageSetup.PrintArea) Then Q1 = False
+                If objName.Name <> "売上_5月" Then Q1 = False
+                If MyApp.Worksheets(1).PageSetup.PrintArea = "" Then Q1 = False
                 ' This is a substring test: the print area must appear inside what the named range
                 ' "売上_5月" refers to.
                 If objName.RefersTo.IndexOf(.PrintArea) < 0 Then Q1 = False

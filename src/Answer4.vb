@@ -269,7 +269,7 @@ Module Answer4
         Q1 = False
 
         'ユーザー設定されていて、名前とセル範囲のチェック
-        Dim nm As Name = ""
+        Dim nm As Name = Nothing
         ' Exit For stops at the first name with this text. The address must be in the absolute
         ' form Excel returns by default.
         For Each nm In MyApp.Workbooks(1).Names
@@ -784,7 +784,7 @@ LBL_SMS011:
         'ただの値に置き換えられていないか
         For nRow As Integer = 6 To 10
             Dim sData As String = MyApp.Worksheets(1).Cells(nRow, 6).Formula
-            If sData.IndexOf("=") = 0 Then Q2 = False
+            If sData.IndexOf("=") <> 0 Then Q2 = False
         Next
     End Function
 

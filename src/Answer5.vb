@@ -128,7 +128,7 @@ Module Answer5
             If MyApp.Worksheets(1).Cells(i, 8).Formula.IndexOf("=IF(G") < 0 Then
                 Q1 = False
             End If
-            If MyApp.Worksheets(1).Cells(i, 8).Formula.IndexOf(">=20,""↑"",""↓"")") < 0 Then
+            If (MyApp.Worksheets(1).Cells(i, 8).Formula.IndexOf(">=20%,""↑"",""↓"")") < 0) And (MyApp.Worksheets(1).Cells(i, 8).Formula.IndexOf(">=0.2,""↑"",""↓"")") < 0) Then
                 Q1 = False
             End If
         Next i
@@ -1101,7 +1101,7 @@ Module Answer5
             If (MyRange Is Nothing) Then
                 Q1 = False
             Else
-                If (MyRange.Row <> 5) And (MyRange.Column <> 3) Then
+                If (MyRange.Row <> 5) Or (MyRange.Column <> 3) Then
                     Q1 = False
                 End If
             End If
@@ -1195,7 +1195,7 @@ Module Answer5
         If MyWorkBook2.Worksheets.Count <> 3 Then
             Q1 = False
         Else
-            If (MyWorkBook2.Worksheets(1).Name <> "4月集計") And (MyWorkBook2.Worksheets(2).Name <> "5月集計") Then
+            If (MyWorkBook2.Worksheets(1).Name <> "4月集計") Or (MyWorkBook2.Worksheets(2).Name <> "5月集計") Then
                 Q1 = False
             End If
         End If

@@ -27,7 +27,7 @@ Friend Class CTextBoxN
             Case 38
                 TextBox.Text = TextBox.Text + 1
             Case 40
-                TextBox.Text = TextBox.Text - 1
+                If TextBox.Text > 0 Then TextBox.Text = TextBox.Text - 1
         End Select
 
         RaiseEvent TextBoxKeyDown(KeyCode, Shift)

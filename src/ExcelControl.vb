@@ -98,6 +98,7 @@ Module ExcelControl
 
         If SetMyApplication() = False Then
             MsgBoxError("このMOS模擬テストを実行するには、Office製品がパソコンにインストールされている必要があります。")
+            Return True
         End If
         ' Val turns a version string such as "14.0" into 14.
         If Val(MyApp.Version) <> 14 Then
@@ -915,7 +916,8 @@ NextLoop:
 
         ' Only names ending in .htm or .html return True. Then all four extensions sharing the
         ' stem are deleted, along with the folder built from it. For example, "C:\x\page.htm"
-        ' gives the stem "C:\x\page." and deletes page.htm, page.html, page.mht and page.mhtml.
+        ' gives the stem "C:\x\page." and deletes page.htm, page.html, page.mht, page.mhtml and the
+        ' folder page_files.
         If LCase(Mid(FileName, InStrRev(FileName, "."))) = ".htm" Or LCase(Mid(FileName, InStrRev(FileName, "."))) = ".html" Then
             DeleteAllHtmls = True
             Dim tmp As String = Left(FileName, InStrRev(FileName, "."))
@@ -923,7 +925,7 @@ NextLoop:
             Kill(tmp & "html")
             Kill(tmp & "mht")
             Kill(tmp & "mhtml")
-            RemoveFolder(tmp & "files", 0)
+            RemoveFolder(Left(tmp, Len(tmp) - 1) & "_files", 0)
         End If
     End Function
 

@@ -305,7 +305,9 @@ Module basMain
         LoadData = False
 
         ' The base key must exist under HKLM and regtest must pass. Otherwise the error path runs.
-        If Not Microsoft.Win32.Registry.LocalMachine.OpenSubKey(BaseKeyName, False) Is Nothing Then
+        Dim BaseKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(BaseKeyName, False)
+        If Not BaseKey Is Nothing Then
+            BaseKey.Close()
             If regtest() Then
                 LoadData = True
             End If
@@ -468,6 +470,7 @@ Module basMain
 LoadError:
         Call MsgBoxError("成績を読み込めませんでした。セットアップを再実行してください。")
         Call DeleteKey()
+        LoadData = False
         Exit Function
 
     End Function

@@ -172,7 +172,7 @@ Friend Class frmTotalScore
 
 		' Images 0 to 80 must cover every slot of all 20 questions. Only missing ones are loaded.
 		' All are hidden first so marks from the previous activation do not remain.
-		For i = 1 To 80
+		For i = 0 To 80
 			If (imgCorrect.Count <= i) Then
 				imgCorrect.Load(i)
 			End If

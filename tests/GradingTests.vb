@@ -1,10 +1,9 @@
 Imports Excel = Microsoft.Office.Interop.Excel
 
-' CheckQ308, CheckQ319 and CheckQ320 grade e03-08, e03-19 and e03-20 through CheckQuestion, on a
-' stand-in workbook set right and then set wrong.
+' The graders through CheckQuestion, on a stand-in workbook set right and then set wrong.
 Public Class GradingTests
-    Private Function Grade(ByVal Question As Short) As Boolean
-        BunruiNo = 2
+    Private Function Grade(ByVal Question As Short, Optional ByVal Chapter As Short = 2) As Boolean
+        BunruiNo = Chapter
         QuestionNo = Question
         QuestionNoNow = 0
         Return CheckQuestion()
@@ -75,5 +74,76 @@ Public Class GradingTests
         Assert.False(Grade(19))
         Assert.False(Q1)
         Assert.False(Q2)
+    End Sub
+
+    <Fact>
+    Public Sub TrendFormulaKeepsItsLabels()
+        Dim Sheet As Object = OpenWorkbook()
+        For Row As Integer = 4 To 16
+            Sheet.Cells(Row, 8).Formula = "=ROUNDDOWN(G" & Row & ",3)"
+            Sheet.Cells(Row, 9).Formula = ""
+        Next
+        Sheet.Range("I4").Formula = "=IF(H4>=E4,""好調"",""不振"")"
+        Sheet.Range("I5").Borders(Excel.XlBordersIndex.xlEdgeTop).Weight = 2
+        Sheet.Range("I6").Borders(Excel.XlBordersIndex.xlEdgeTop).Weight = 2
+        Sheet.Range("I5").Formula = "=IF(E5<=H5,""好調"",""不振"")"
+        Grade(9, 1)
+        Assert.True(Q1)
+
+        ' The same condition with the labels swapped gives the opposite trend.
+        Sheet.Range("I5").Formula = "=IF(E5<=H5,""不振"",""好調"")"
+        Grade(9, 1)
+        Assert.False(Q1)
+    End Sub
+
+    <Fact>
+    Public Sub CopiedFormulasAreNotPlainValues()
+        Dim Sheet As Object = OpenWorkbook()
+        For Row As Integer = 5 To 10
+            Sheet.Cells(Row, 6).Formula = "=B" & Row & "*E" & Row & "-$F$12"
+        Next
+        Sheet.Range("F5").Formula = "=B5*E5-$F$12"
+        Sheet.Range("F5").Value = 111000
+        Grade(14, 3)
+        Assert.True(Q2)
+
+        Sheet.Cells(8, 6).Formula = "98000"
+        Grade(14, 3)
+        Assert.False(Q2)
+    End Sub
+
+    <Fact>
+    Public Sub ThresholdAsPercentOrDecimal()
+        Dim Sheet As Object = OpenWorkbook()
+        Sheet.Range("H4").Formula = "=IF(G4>=20%,""↑"",""↓"")"
+        For Row As Integer = 5 To 9
+            Sheet.Cells(Row, 8).Formula = "=IF(G" & Row & If(Row = 7, ">=0.2", ">=20%") & ",""↑"",""↓"")"
+        Next
+        Grade(1, 4)
+        Assert.True(Q1)
+
+        Sheet.Cells(9, 8).Formula = "=IF(G9>=30%,""↑"",""↓"")"
+        Grade(1, 4)
+        Assert.False(Q1)
+    End Sub
+
+    ' The print area of e03-12 must be set, and lie inside the range named 売上_5月.
+    Private Function PrintAreaIsGraded(ByVal Area As String, ByVal ParamArray Names() As String) As Boolean
+        Dim Sheet As Object = OpenWorkbook()
+        For i As Integer = 0 To Names.Length - 1
+            ExcelControl.MyApp.Workbooks(1).Names(i + 1).Name = Names(i)
+            ExcelControl.MyApp.Workbooks(1).Names(i + 1).RefersTo = "='5月'!$A$1:$F$20"
+        Next
+        Sheet.PageSetup.PrintArea = Area
+        ExcelControl.MyApp.Windows(1).View = Excel.XlWindowView.xlNormalView
+        Grade(11)
+        Return Q1
+    End Function
+
+    <Fact>
+    Public Sub PrintAreaOfTheNamedRange()
+        Assert.True(PrintAreaIsGraded("$A$1:$F$20", "印刷用", "売上_5月"))
+        Assert.False(PrintAreaIsGraded("", "売上_5月"))
+        Assert.False(PrintAreaIsGraded("$A$1:$F$20", "売上_4月", "印刷用"))
     End Sub
 End Class

@@ -31,6 +31,10 @@ Public Class MockTestTests
         Assert.False(HistoryInfo(1).ScoreInfo(15).Correct)
         Assert.False(HistoryInfo(1).ScoreInfo(0).Correct)
         Assert.Equal(CStr(HistoryInfo(1).TotalScore), Report.lblTotalScore.Text)
+        ' Shown again for a result whose first mark differs, the first slot holds that mark alone.
+        HistoryInfo(1).ScoreInfo(0).Setsumon(0) = Not HistoryInfo(1).ScoreInfo(0).Setsumon(0)
+        Activated(Report)
+        Assert.NotEqual(Report.imgCorrect(0).Visible, Report.imgUncorrect(0).Visible)
         Report.cmdClose.PerformClick()
         Assert.True(Menu.Visible)
     End Sub
