@@ -127,6 +127,39 @@ Public Class GradingTests
         Assert.False(Q1)
     End Sub
 
+    <Fact>
+    Public Sub EachCellNeedsBothRules()
+        OpenWorkbook()
+        Dim Sheet As Object = ExcelControl.MyApp.Worksheets("4月")
+        For Row As Integer = 3 To 16
+            For Column As Integer = 3 To 4
+                With Sheet.Cells(Row, Column).FormatConditions(1)
+                    .Type = Excel.XlFormatConditionType.xlCellValue
+                    .Operator = Excel.XlFormatConditionOperator.xlGreaterEqual
+                    .Formula1 = "=400"
+                    .Interior.Color = 49407
+                    .Font.Bold = True
+                    .Font.Italic = False
+                    .Font.Color = DBNull.Value
+                End With
+                With Sheet.Cells(Row, Column).FormatConditions(2)
+                    .Type = Excel.XlFormatConditionType.xlCellValue
+                    .Operator = Excel.XlFormatConditionOperator.xlLess
+                    .Formula1 = "=200"
+                    .Font.Color = &HFF
+                    .Font.Bold = DBNull.Value
+                End With
+            Next
+        Next
+        Grade(5, 1)
+        Assert.True(Q2)
+
+        ' The last cell keeps only the first rule.
+        Sheet.Cells(16, 4).FormatConditions.Count = 1
+        Grade(5, 1)
+        Assert.False(Q2)
+    End Sub
+
     ' The print area of e03-12 must be set, and lie inside the range named 売上_5月.
     Private Function PrintAreaIsGraded(ByVal Area As String, ByVal ParamArray Names() As String) As Boolean
         Dim Sheet As Object = OpenWorkbook()

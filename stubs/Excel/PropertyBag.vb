@@ -67,6 +67,9 @@ Namespace Microsoft.Office.Interop.Excel
         Public Function GetDefault(ByVal Args() As Object) As Object
             Dim Key As String = KeyOf("", Args)
             Dim Value As Object = Nothing
+            ' A collection given a count has no item past it; Excel raises an error for one.
+            Dim Count As Object = Nothing
+            If Args.Length = 1 AndAlso Not TypeOf Args(0) Is String AndAlso m_Values.TryGetValue("Count", Count) AndAlso CInt(Args(0)) > CInt(Count) Then Throw New ArgumentException("Invalid procedure call or argument")
             If m_Values.TryGetValue(Key, Value) Then Return Value
             Dim ChildType As Type = Nothing
             If Not ItemTypes.TryGetValue(Kind, ChildType) Then ChildType = GetType(PropertyBag)
