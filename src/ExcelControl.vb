@@ -447,14 +447,14 @@ NextLoop:
             'マエ処理種類判定
             On Error Resume Next
             Select Case ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforeQuestion
-                Case 100 'コマンドバー非表示
+                Case BeforeQuestion.CloseCommandBars 'コマンドバー非表示
                     CloseCommandBar(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1)
                     ' The second command bar name is used only when it is longer than 3
                     ' characters.
                     If ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2.Length > 3 Then CloseCommandBar(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2)
-                Case 101 'ファイル置換 BeforePara1:元ファイル名 BeforePara2:先ファイル名
+                Case BeforeQuestion.CopyFile 'ファイル置換 BeforePara1:元ファイル名 BeforePara2:先ファイル名
                     FileCopy(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1, ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2)
-                Case 107 'マスタファイル＆データファイルコピー（ピクチャフォルダにコピー）BeforePara1:フォルダ名 BeforePara2:マスタファイル BeforePara3:データファイル BeforePara4:テキストファイル
+                Case BeforeQuestion.CopySourceFilesToMyPictDir 'マスタファイル＆データファイルコピー（ピクチャフォルダにコピー）BeforePara1:フォルダ名 BeforePara2:マスタファイル BeforePara3:データファイル BeforePara4:テキストファイル
                     ' BeforePara1 is appended without a separator, so a non-empty folder name
                     ' needs its own leading backslash. When it is empty, files go straight into
                     ' the base folder and no MkDir is done.
@@ -473,7 +473,7 @@ NextLoop:
                     If Not ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara6 Is Nothing Then
                         FileCopy(SourceDir & ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara6, NewFolder & ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara6)
                     End If
-                Case 108 'マスタファイル＆データファイルコピー（ドキュメントフォルダにコピー）BeforePara1:フォルダ名 BeforePara2:マスタファイル BeforePara3:データファイル BeforePara4:テキストファイル
+                Case BeforeQuestion.CopySourceFilesToMyDocDir 'マスタファイル＆データファイルコピー（ドキュメントフォルダにコピー）BeforePara1:フォルダ名 BeforePara2:マスタファイル BeforePara3:データファイル BeforePara4:テキストファイル
                     Dim NewFolder As String = GetFolderPath(5) & ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1 & "\"
                     If ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1 <> "" Then MkDir(NewFolder)
                     FileCopy(SourceDir & ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2, NewFolder & ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2)
@@ -489,60 +489,60 @@ NextLoop:
                     If Not ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara6 Is Nothing Then
                         FileCopy(SourceDir & ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara6, NewFolder & ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara6)
                     End If
-                Case 102 'ファイルコピー＆開く BeforePara1:元ファイル名（フルパス） BeforePara2:先ファイル名（フルパス）
+                Case BeforeQuestion.CopyOpenFile 'ファイルコピー＆開く BeforePara1:元ファイル名（フルパス） BeforePara2:先ファイル名（フルパス）
                     FileCopy(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1, ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2)
                     'ドキュメントを開く
                     MyApp.Workbooks.Open(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2 _
                         , , , , , , , , , , , , )
 
-                Case 103 'ファイルコピー BeforePara1:元ファイル名（フルパス） BeforePara2:先ファイル名（フルパス）
+                Case BeforeQuestion.CopyOpenWordFile 'ファイルコピー BeforePara1:元ファイル名（フルパス） BeforePara2:先ファイル名（フルパス）
                     FileCopy(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1, ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2)
                     ActivateDocument(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2)
                 Case 104 'ファイルコピー（フォルダ指定あり） BeforePara1:元ファイル名（フルパス） BeforePara2:コピー先フォルダ名 BeforePara3:コピー先ファイル名
                     ' The target folder is created only when it does not exist yet.
                     If Not FileExist(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2) Then MkDir(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2)
                     FileCopy(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1, ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2 & "\" & ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara3)
-                Case 110 '不要なファイルを削除する
+                Case BeforeQuestion.DelExstraFiles '不要なファイルを削除する
                     DeleteExtraFiles()
-                Case 111 '一時的にフォルダ作成（削除は終了処理で行うこと）
+                Case BeforeQuestion.MakeDir '一時的にフォルダ作成（削除は終了処理で行うこと）
                     MkDir(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1)
-                Case 112 '一時的にフォルダを作成しファイルをコピー（削除は終了処理で）
+                Case BeforeQuestion.MakeDirCopyFile '一時的にフォルダを作成しファイルをコピー（削除は終了処理で）
                     MkDir(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1)
                     FileCopy(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara2, ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara3)
                 Case 113 '画像変換しない
                     Continue For
-                Case 114 'デフォルトブラウザ変更
+                Case BeforeQuestion.ChangeBrowser 'デフォルトブラウザ変更
                     ChangeDefaultBrowser(0)
-                Case 115 '問題ドキュメントを開いたときは最大化にする
+                Case BeforeQuestion.WindowMax '問題ドキュメントを開いたときは最大化にする
                     MyApp.Windows(1).WindowState = Excel.XlWindowState.xlMaximized
-                Case 121 'ユーザー名の退避
+                Case BeforeQuestion.SaveUserNameInitials 'ユーザー名の退避
                     UserName = MyApp.Application.UserName
                     UserInitials = CObj(MyApp.Application).UserInitials
-                Case 122 '既定のフォルダを退避
+                Case BeforeQuestion.SaveDocumentsPath '既定のフォルダを退避
                     DefaultDocumentPath = CObj(MyApp).Options.DefaultFilePath(0)
                     If ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1.Length > 0 Then MkDir(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1)
-                Case 125 '数式バーを常に表示する
+                Case BeforeQuestion.DisplayFormulaBar '数式バーを常に表示する
                     DefaultFormulaBar = MyApp.DisplayFormulaBar
                     MyApp.DisplayFormulaBar = True
-                Case 127 'テストコード：ステータスバー
+                Case BeforeQuestion.HideStatusBar 'テストコード：ステータスバー
                     DefaultStatusBar = MyApp.DisplayStatusBar
                     MyApp.DisplayStatusBar = False
-                Case 126 'テストコード：ステータスバー
+                Case BeforeQuestion.ShowStatusBar 'テストコード：ステータスバー
                     DefaultStatusBar = MyApp.DisplayStatusBar
                     MyApp.DisplayStatusBar = True
-                Case 128 'テストコード：コメント（コメントのインジケータを表示する）
+                Case BeforeQuestion.DisplayCommentIndicatorOnly 'テストコード：コメント（コメントのインジケータを表示する）
                     DefaultCommentIndicator = MyApp.DisplayCommentIndicator
                     MyApp.DisplayCommentIndicator = Excel.XlCommentDisplayMode.xlCommentIndicatorOnly
-                Case 129 'テストコード：文書プロパティパネル
+                Case BeforeQuestion.HideDocumentInformationPanel 'テストコード：文書プロパティパネル
                     DefaultDocumentInformationPanel = MyApp.DisplayDocumentInformationPanel
                     MyApp.DisplayDocumentInformationPanel = False
-                Case 130 'テストコード：PDF保存機能の確認
+                Case BeforeQuestion.CheckPDFAddIn 'テストコード：PDF保存機能の確認
                     tmp = System.Environment.GetFolderPath(System.Environment.SpecialFolder.ProgramFiles) & "\Common Files\Microsoft Shared\OFFICE14\"
                     ' The message in BeforePara1 is shown when the PDF export DLL is not found.
                     If (System.IO.File.Exists(tmp & "EXP_PDF.DLL") = True And System.IO.File.Exists(tmp & "EXP_PDF.DLL") = True) = False Then
                         System.Windows.Forms.MessageBox.Show(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
-                Case 131 'テストコード：デジタル証明書
+                Case BeforeQuestion.CheckCertificate 'テストコード：デジタル証明書
                     ' Workbooks.Close closes every open workbook. Rows run in array order, so a
                     ' 131 row after a 102 row also closes the workbook that 102 opened.
                     MyApp.Workbooks.Add()
@@ -556,38 +556,38 @@ NextLoop:
                         System.Windows.Forms.MessageBox.Show(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).BeforePara1, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
                     CertStore.Close()
-                Case 116 '作業中のドキュメントは自動保存しない
+                Case BeforeQuestion.SaveAutoRecover '作業中のドキュメントは自動保存しない
                     DefaultRestoreEanble = MyApp.AutoRecover.Enabled
                     DefaultRestoreTime = MyApp.AutoRecover.Time
                     MyApp.AutoRecover.Enabled = False
                     ' AutoRecover.Time is in minutes; the previous interval is saved first.
                     MyApp.AutoRecover.Time = 10
-                Case 123 'UIファイルを消す
+                Case BeforeQuestion.SaveOfficeUIFile 'UIファイルを消す
                     Kill(OfficeUIFile)
-                Case 159 '再計算の設定を自動にする（以下アフター処理）
+                Case BeforeQuestion.SetCalculationAutomation '再計算の設定を自動にする（以下アフター処理）
                     DefaultCalculation = MyApp.Calculation
                     DefaultCalculateBeforeSave = MyApp.CalculateBeforeSave
                     MyApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
                     MyApp.CalculateBeforeSave = True
                     DefaultIteration = MyApp.Iteration
                     MyApp.Iteration = False
-                Case 160 '再計算の設定を変えずにそのまま退避（以下アフター処理）
+                Case BeforeQuestion.SaveCalculationAutomation '再計算の設定を変えずにそのまま退避（以下アフター処理）
                     DefaultCalculation = MyApp.Calculation
                     DefaultCalculateBeforeSave = MyApp.CalculateBeforeSave
-                Case 162 '再計算を手動にする（以下アフター処理）
+                Case BeforeQuestion.ResetCalculationAutomation '再計算を手動にする（以下アフター処理）
                     DefaultCalculation = MyApp.Calculation
                     DefaultCalculateBeforeSave = MyApp.CalculateBeforeSave
                     MyApp.Calculation = Excel.XlCalculation.xlCalculationManual
 
-                Case 161 '反復計算をオフにする（以下アフター処理）
+                Case BeforeQuestion.ResetIteration '反復計算をオフにする（以下アフター処理）
                     DefaultIteration = MyApp.Iteration
                     DefaultMaxIterations = MyApp.MaxIterations
                     MyApp.Iteration = False
                     MyApp.MaxIterations = 100
-                Case 166  'エラー チェックでのエラー表示色の変更を回避する
+                Case BeforeQuestion.ResetErrorIndicatorColorIndex  'エラー チェックでのエラー表示色の変更を回避する
                     ErrorIndicatorColorIndex = MyApp.ErrorCheckingOptions.IndicatorColorIndex
                     MyApp.ErrorCheckingOptions.IndicatorColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
-                Case 163 'エラー チェックが行われないようにする
+                Case BeforeQuestion.ResetBackgroundChecking 'エラー チェックが行われないようにする
                     BackgroundChecking = MyApp.ErrorCheckingOptions.BackgroundChecking
                     MyApp.ErrorCheckingOptions.BackgroundChecking = False
                 Case Else
@@ -708,7 +708,7 @@ NextLoop:
             ' restores 122, 126 restores 125, 121 restores 116, 166 restores 159/160/162, 167
             ' restores 161, 169 restores 166, and 171 restores 163.
             Select Case ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterQuestion
-                Case 125 'ブックを閉じる前に指定のウィンドウを終了する
+                Case AfterQuestion.TerminateApplicationBeforeClose 'ブックを閉じる前に指定のウィンドウを終了する
                     TerminateApplication(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1, Nothing)
                     System.Windows.Forms.Application.DoEvents()
             End Select
@@ -722,9 +722,9 @@ NextLoop:
             'アト処理種類判定
             On Error Resume Next
             Select Case ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterQuestion
-                Case 106 'ファイル置換
+                Case AfterQuestion.CopyFile 'ファイル置換
                     FileCopy(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1, ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara2)
-                Case 107 '終了時にファイルを削除
+                Case AfterQuestion.DelFile '終了時にファイルを削除
                     tmp = ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1
                     If Not DeleteAllHtmls(tmp) Then
                         Kill(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1)
@@ -735,14 +735,14 @@ NextLoop:
                     If ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara3 IsNot Nothing Then
                         Kill(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara3)
                     End If
-                Case 100 'アドイン非表示
+                Case AfterQuestion.CloseCommandBars 'アドイン非表示
                     CloseCommandBar(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1)
                     ' The second command bar name is used only when it is longer than 3
                     ' characters.
                     If ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara2.Length > 3 Then CloseCommandBar(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara2)
-                Case 112 'ブックをすべて閉じる
+                Case AfterQuestion.CloseFile 'ブックをすべて閉じる
                     CloseAllWorkbooks()
-                Case 113 'ブックをすべて閉じてファイルを削除する
+                Case AfterQuestion.CloseDelFile 'ブックをすべて閉じてファイルを削除する
                     CloseAllWorkbooks()
                     tmp = ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara2
                     If Not DeleteAllHtmls(tmp) Then
@@ -757,7 +757,7 @@ NextLoop:
                     If CInt(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1) >= 3 And Len(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara4) > 0 Then
                         Kill(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara4)
                     End If
-                Case 115 'アクロバットとブラウザを閉じ、ファイル開放後にkill
+                Case AfterQuestion.CloseDelPdfXps 'アクロバットとブラウザを閉じ、ファイル開放後にkill
                     CloseWindowByClassName("AcrobatSDIWindow")
                     CloseWindowByClassName("MUSHYBAR")
                     CloseWindowByClassName("IEFrame")
@@ -765,10 +765,10 @@ NextLoop:
                     CloseAllWorkbooks()
                     Kill(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1)
 
-                Case 116 'Wordの終了とファイル削除
+                Case AfterQuestion.CloseDelWordFile 'Wordの終了とファイル削除
                     QuitAppWord()
                     Kill(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara2)
-                Case 104 'ブラウザにフォーカス,ブラウザを閉じる
+                Case AfterQuestion.CloseBrowser 'ブラウザにフォーカス,ブラウザを閉じる
                     HWnd = FindWindow("IEFrame", vbNullString)
                     If HWnd Then
                         ac = GetWindowText(HWnd, buf.Value, Len(buf.Value))
@@ -782,20 +782,20 @@ NextLoop:
                         End If
                     End If
                     ChangeDefaultBrowser(1)
-                Case 102 'Outlookを閉じる
+                Case AfterQuestion.CloseOutlook 'Outlookを閉じる
                     ox = GetObject(, "Outlook.Application")
                     If Not ox Is Nothing Then
                         ox.Application.Quit()            '終了
                     End If
-                Case 110 '一時保存していたファイル削除
+                Case AfterQuestion.DelSavedFile '一時保存していたファイル削除
                     ' The length check skips an empty or very short path, so Kill never receives a
                     ' bare or near-empty name.
                     If SavedFileToBeDeleted.Length > 10 Then Kill(SavedFileToBeDeleted)
-                Case 108 '不要なファイルを削除する
+                Case AfterQuestion.DelExstraFiles '不要なファイルを削除する
                     DeleteExtraFiles()
-                Case 118 'フォルダ削除
+                Case AfterQuestion.RemoveDir 'フォルダ削除
                     RmDir(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara3)
-                Case 119 '.htmファイル削除と開放後にkill
+                Case AfterQuestion.RmDirCloseDel '.htmファイル削除と開放後にkill
                     CloseAllWorkbooks()
                     tmp = ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara2
                     If Not DeleteAllHtmls(tmp) Then
@@ -814,9 +814,9 @@ NextLoop:
                     Dir(GetFolderPath(5), FileAttribute.Directory)
                     RemoveFolder(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara3, 0)
                 Case 120 '段組み回答を表示（現在実行せず）
-                Case 131 'デフォルトブラウザを元に戻す
+                Case AfterQuestion.ChangeBrowser 'デフォルトブラウザを元に戻す
                     ChangeDefaultBrowser(1)
-                Case 132 '.htmファイル削除と開放後にkill,ブラウザにフォーカス,ブラウザを閉じる
+                Case AfterQuestion.CloseDelTerminate '.htmファイル削除と開放後にkill,ブラウザにフォーカス,ブラウザを閉じる
                     CloseAllWorkbooks()
                     tmp = ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara2
                     If Not DeleteAllHtmls(tmp) Then
@@ -831,34 +831,34 @@ NextLoop:
                         End If
                     End If
                     ChangeDefaultBrowser(1)
-                Case 101 '作業ウィンドウを閉じる
+                Case AfterQuestion.CloseResearch '作業ウィンドウを閉じる
                     MyApp.CommandBars("Task Pane").Visible = False
 
-                Case 136 'Microsoft Office ユーザー設定ファイルを変更しているときはExcelを終了する
+                Case AfterQuestion.RestartApp 'Microsoft Office ユーザー設定ファイルを変更しているときはExcelを終了する
                     ForceQuit()
 
-                Case 141 'ユーザー名の復元
+                Case AfterQuestion.RestoreUserNameInitials 'ユーザー名の復元
                     MyApp.Application.UserName = UserName
                     CObj(MyApp.Application).UserInitials = UserInitials
-                Case 142 '既定のフォルダを復元
+                Case AfterQuestion.RestoreDocumentsPath '既定のフォルダを復元
                     CObj(MyApp).Options.DefaultFilePath(0) = DefaultDocumentPath
                     If ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1.Length > 0 Then RmDir(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1)
-                Case 126 '数式バーの設定を復元
+                Case AfterQuestion.RestoreFormulaBar '数式バーの設定を復元
                     MyApp.DisplayFormulaBar = DefaultFormulaBar
-                Case 127 'テストコード：ステータスバー
+                Case AfterQuestion.RestoreStatusBar 'テストコード：ステータスバー
                     MyApp.DisplayStatusBar = DefaultStatusBar
-                Case 128 'テストコード：コメント
+                Case AfterQuestion.RestoreCommentIndicator 'テストコード：コメント
                     MyApp.DisplayCommentIndicator = DefaultCommentIndicator
-                Case 129 'テストコード：文書プロパティパネル
+                Case AfterQuestion.RestoreDocumentInformationPanel 'テストコード：文書プロパティパネル
                     MyApp.DisplayDocumentInformationPanel = DefaultDocumentInformationPanel
-                Case 130 'テストコード：署名ウィンドウ
+                Case AfterQuestion.CloseSignaturesPane 'テストコード：署名ウィンドウ
                     MyApp.Workbooks.Add()
                     MyApp.Workbooks(1).Signatures.ShowSignaturesPane = False
                     MyApp.Workbooks.Close()
-                Case 121 '作業中のドキュメントを自動保存するかについて戻す
+                Case AfterQuestion.RestoreAutoRecover '作業中のドキュメントを自動保存するかについて戻す
                     MyApp.AutoRecover.Enabled = DefaultRestoreEanble
                     MyApp.AutoRecover.Time = DefaultRestoreTime
-                Case 122 'UIファイルを元に戻す
+                Case AfterQuestion.RestoreOfficeUIFile 'UIファイルを元に戻す
                     ' When a UI file exists, it is deleted and Excel is force-quit, with a
                     ' 3-second wait.
                     If FileExist(OfficeUIFile) Then
@@ -866,7 +866,7 @@ NextLoop:
                         ForceQuit()
                         WaitSecond(3)
                     End If
-                Case 168 '開発タブを非表示に戻す
+                Case AfterQuestion.RestoreDeveloperTools '開発タブを非表示に戻す
                     ' -1 stands for a missing or non-numeric registry value, so that case is also
                     ' written as 0 and Excel is force-quit.
                     currentDeveloperTools = -1
@@ -880,20 +880,20 @@ NextLoop:
                         ForceQuit()
                         WaitSecond(2)
                     End If
-                Case 166 '再計算の設定を復元する
+                Case AfterQuestion.RestoreCalculation '再計算の設定を復元する
                     MyApp.Calculation = DefaultCalculation
                     MyApp.CalculateBeforeSave = DefaultCalculateBeforeSave
                     ' Iteration comes from DefaultIteration, which only before-steps 159 and 161
                     ' save; 160 and 162 leave it unchanged.
                     MyApp.Iteration = DefaultIteration
-                Case 167 '反復計算の設定を復元
+                Case AfterQuestion.RestoreIteration '反復計算の設定を復元
                     MyApp.Iteration = DefaultIteration
                     MyApp.MaxIterations = DefaultMaxIterations
-                Case 169 'エラー チェックでのエラー表示色を復元する
+                Case AfterQuestion.RestoreErrorIndicatorColorIndex 'エラー チェックでのエラー表示色を復元する
                     MyApp.ErrorCheckingOptions.IndicatorColorIndex = ErrorIndicatorColorIndex
-                Case 171  'エラー チェックの設定を復元する
+                Case AfterQuestion.RestoreBackgroundChecking  'エラー チェックの設定を復元する
                     MyApp.ErrorCheckingOptions.BackgroundChecking = BackgroundChecking
-                Case 124 'Excel2010起動時の最適化に関するアラートメッセージが表示された場合、終了させる
+                Case AfterQuestion.TerminateApplication 'Excel2010起動時の最適化に関するアラートメッセージが表示された場合、終了させる
                     TerminateApplication(ShikenInfo(BunruiNo, QuestionNo).QuestionInfo(itr).AfterPara1, Nothing)
                     System.Windows.Forms.Application.DoEvents()
                 Case Else

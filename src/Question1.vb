@@ -91,8 +91,8 @@ Module Question1
         ' the second task of e01-02 gets them. Tasks that never set these fields or the AfterPara
         ' fields are not written by this Sub at all, so they keep whatever value the entry already
         ' held.
-        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).BeforeQuestion = 123
-        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterQuestion = 122
+        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).BeforeQuestion = BeforeQuestion.SaveOfficeUIFile
+        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterQuestion = AfterQuestion.RestoreOfficeUIFile
 
         QuestionNum = QuestionNum + 1
         ShikenInfo(NumberOfExercise, QuestionNum).QuestionFile = "e01-03.xlsx"
@@ -180,7 +180,7 @@ Module Question1
         ' on e01-11 takes its path in AfterPara1 instead. Which slot carries what depends on the
         ' check number, so copy the pattern from an entry with the same AfterQuestion value, not
         ' from a neighbouring entry.
-        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterQuestion = 113
+        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterQuestion = AfterQuestion.CloseDelFile
         ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterPara1 = "1"
         ' AfterPara2 is built when this Sub runs, so the stored path is fixed at fill time. If
         ' what GetFolderPath(5) returns changes later, this entry keeps the old path until
@@ -352,7 +352,7 @@ Module Question1
         ' Check 115 reads its path from AfterPara1 alone. The folder, the file name and the .xps
         ' extension must match what the task text tells the user to save, or the stored path and
         ' the saved file will differ.
-        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterQuestion = 115
+        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterQuestion = AfterQuestion.CloseDelPdfXps
         ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterPara1 = GetFolderPath(5) & "\レッスン紹介.xps"
 
         QuestionNum = QuestionNum + 1
@@ -544,8 +544,8 @@ Module Question1
         ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).Point1 = 1
         ' The before and after numbers are chosen separately, and neither is derived from the
         ' other: 116 before and 121 after here, 123 before and 122 after on e01-02.
-        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).BeforeQuestion = 116
-        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterQuestion = 121
+        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).BeforeQuestion = BeforeQuestion.SaveAutoRecover
+        ShikenInfo(NumberOfExercise, QuestionNum).QuestionInfo(1).AfterQuestion = AfterQuestion.RestoreAutoRecover
 
         QuestionNum = QuestionNum + 1
         ShikenInfo(NumberOfExercise, QuestionNum).QuestionFile = "e01-19.xlsx"

@@ -536,13 +536,13 @@ Module Question2
         ' Only this task and the single task of the last problem set the Before and After fields.
         ' Every other task leaves them untouched, so tasks without a preparation or check step
         ' carry whatever those fields already held.
-        ShikenInfo(Problem, No).QuestionInfo(1).BeforeQuestion = 130
+        ShikenInfo(Problem, No).QuestionInfo(1).BeforeQuestion = BeforeQuestion.CheckPDFAddIn
         ' This message is shown before the task. The second task cannot be done without PDF saving
         ' support, so the user is told first instead of failing at the save step.
         ShikenInfo(Problem, No).QuestionInfo(1).BeforePara1 = "この問題の設問2を解答するには、PDF形式の保存に対応したアドインプログラムが必要です。"
         ' This check expects a saved file at AfterPara1 rather than a change inside the workbook.
         ' It is set on QuestionInfo(1) because the PDF is the second task of this problem.
-        ShikenInfo(Problem, No).QuestionInfo(1).AfterQuestion = 115
+        ShikenInfo(Problem, No).QuestionInfo(1).AfterQuestion = AfterQuestion.CloseDelPdfXps
         ' The file name and folder here must match the instruction text ("トレーニング例", saved as PDF
         ' into the ［ドキュメント］ folder). If one is changed without the other, a correct answer is
         ' saved somewhere other than where this path points.
@@ -760,7 +760,7 @@ Module Question2
         ' This is the only problem that needs a second workbook in place before the task starts.
         ' It therefore carries a preparation step with a source and a destination path, and a
         ' check step that reuses the destination.
-        ShikenInfo(Problem, No).QuestionInfo(0).BeforeQuestion = 102
+        ShikenInfo(Problem, No).QuestionInfo(0).BeforeQuestion = BeforeQuestion.CopyOpenFile
         ' The second workbook comes from SourceDir. Its file name must stay identical to the one
         ' in BeforePara2 and in the instruction text, or the sheet is copied into a workbook the
         ' check never looks at.
@@ -769,7 +769,7 @@ Module Question2
         ' It goes under GetFolderPath(5), the same folder expression used for the PDF in the
         ' fourteenth problem.
         ShikenInfo(Problem, No).QuestionInfo(0).BeforePara2 = GetFolderPath(5) & "\体力バランス判定.xlsx"
-        ShikenInfo(Problem, No).QuestionInfo(0).AfterQuestion = 113
+        ShikenInfo(Problem, No).QuestionInfo(0).AfterQuestion = AfterQuestion.CloseDelFile
         ShikenInfo(Problem, No).QuestionInfo(0).AfterPara1 = "1"
         ' Reusing BeforePara2 keeps the checked path equal to the path the workbook is placed at.
         ' Changing the destination above changes the check with it.

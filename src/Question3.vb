@@ -51,8 +51,8 @@ Module Question3
         ' BeforeQuestion and AfterQuestion are set only on a few steps. On all other steps this
         ' sub leaves them, and the Para fields, untouched, so they keep whatever value the entry
         ' already had. No Para values are given with 123 and 122.
-        ShikenInfo(iYear, iNum).QuestionInfo(1).BeforeQuestion = 123
-        ShikenInfo(iYear, iNum).QuestionInfo(1).AfterQuestion = 122
+        ShikenInfo(iYear, iNum).QuestionInfo(1).BeforeQuestion = BeforeQuestion.SaveOfficeUIFile
+        ShikenInfo(iYear, iNum).QuestionInfo(1).AfterQuestion = AfterQuestion.RestoreOfficeUIFile
 
         ' Advance to the next task slot. Without this line the next block would overwrite the
         ' previous task.
@@ -173,7 +173,7 @@ Module Question3
         ShikenInfo(iYear, iNum).QuestionInfo(1).SyouTask = 1
         ShikenInfo(iYear, iNum).QuestionInfo(1).Point1 = 1
         ' Only AfterPara1 goes with AfterQuestion 100, and no BeforeQuestion is set for this step.
-        ShikenInfo(iYear, iNum).QuestionInfo(1).AfterQuestion = 100
+        ShikenInfo(iYear, iNum).QuestionInfo(1).AfterQuestion = AfterQuestion.CloseCommandBars
         ' Unlike the other Para values in this round, this is a literal string, not a file path.
         ShikenInfo(iYear, iNum).QuestionInfo(1).AfterPara1 = "Property Editor"
 
@@ -404,7 +404,7 @@ Module Question3
         ShikenInfo(iYear, iNum).QuestionInfo(1).Point1 = 1
         ' BeforeQuestion 101 carries two paths and AfterQuestion 107 carries one, and all three
         ' end in 部外秘.gif.
-        ShikenInfo(iYear, iNum).QuestionInfo(1).BeforeQuestion = 101
+        ShikenInfo(iYear, iNum).QuestionInfo(1).BeforeQuestion = BeforeQuestion.CopyFile
         ' SourceDir and GetFolderPath are read once, when this sub runs, and the joined string is
         ' stored. If SourceDir changes later, this stored path does not follow until SetQuestion3
         ' runs again.
@@ -413,7 +413,7 @@ Module Question3
         ' must match 部外秘.gif in the task text. Only the folder differs: SourceDir versus
         ' GetFolderPath(39).
         ShikenInfo(iYear, iNum).QuestionInfo(1).BeforePara2 = GetFolderPath(39) & "\部外秘.gif"
-        ShikenInfo(iYear, iNum).QuestionInfo(1).AfterQuestion = 107
+        ShikenInfo(iYear, iNum).QuestionInfo(1).AfterQuestion = AfterQuestion.DelFile
         ' This is the same path as BeforePara2, so the before and after settings for this step
         ' refer to one file. Change both together.
         ShikenInfo(iYear, iNum).QuestionInfo(1).AfterPara1 = GetFolderPath(39) & "\部外秘.gif"
@@ -443,11 +443,11 @@ Module Question3
         ShikenInfo(iYear, iNum).QuestionInfo(1).Point1 = 1
         ' This step has both a before and an after setting: 130 carries a message text, and 115
         ' carries a file path.
-        ShikenInfo(iYear, iNum).QuestionInfo(1).BeforeQuestion = 130
+        ShikenInfo(iYear, iNum).QuestionInfo(1).BeforeQuestion = BeforeQuestion.CheckPDFAddIn
         ' This message names 設問2, so it only holds while the PDF step stays at QuestionInfo(1). If
         ' the step moves, reword the text.
         ShikenInfo(iYear, iNum).QuestionInfo(1).BeforePara1 = "この問題の設問2を解答するには、PDF形式の保存に対応したアドインプログラムが必要です。"
-        ShikenInfo(iYear, iNum).QuestionInfo(1).AfterQuestion = 115
+        ShikenInfo(iYear, iNum).QuestionInfo(1).AfterQuestion = AfterQuestion.CloseDelPdfXps
         ' The file name 会員名簿.pdf repeats the name the task text gives for the saved PDF. Renaming
         ' one without the other leaves this path pointing at a different file.
         ShikenInfo(iYear, iNum).QuestionInfo(1).AfterPara1 = GetFolderPath(5) & "\会員名簿.pdf"

@@ -66,8 +66,8 @@ Module Question4
         ShikenInfo(i, j).QuestionInfo(0).Point1 = 1
         ' This instruction uses the code pair 123 and 122 with no BeforePara or AfterPara values
         ' set, unlike the helper-file tasks.
-        ShikenInfo(i, j).QuestionInfo(0).BeforeQuestion = 123
-        ShikenInfo(i, j).QuestionInfo(0).AfterQuestion = 122
+        ShikenInfo(i, j).QuestionInfo(0).BeforeQuestion = BeforeQuestion.SaveOfficeUIFile
+        ShikenInfo(i, j).QuestionInfo(0).AfterQuestion = AfterQuestion.RestoreOfficeUIFile
         ShikenInfo(i, j).QuestionInfo(1).Question = "２．　問題のブックの下には、ブック「パソコン講座」があらかじめ開かれています。この2つのブックを左右に並べて表示します。左右の表示位置は問いません 。"
         ShikenInfo(i, j).QuestionInfo(1).Keyword1 = Nothing
         ShikenInfo(i, j).QuestionInfo(1).Keyword2 = Nothing
@@ -82,10 +82,10 @@ Module Question4
         ' BeforePara2 the one under GetFolderPath(5). With SourceDir "C:\Q", the first becomes
         ' "C:\Q\パソコン講座.xlsx". Both concatenations add their own backslash, so neither base path
         ' should already end with one.
-        ShikenInfo(i, j).QuestionInfo(1).BeforeQuestion = 102
+        ShikenInfo(i, j).QuestionInfo(1).BeforeQuestion = BeforeQuestion.CopyOpenFile
         ShikenInfo(i, j).QuestionInfo(1).BeforePara1 = SourceDir + "\パソコン講座.xlsx"
         ShikenInfo(i, j).QuestionInfo(1).BeforePara2 = GetFolderPath(5) + "\パソコン講座.xlsx"
-        ShikenInfo(i, j).QuestionInfo(1).AfterQuestion = 113
+        ShikenInfo(i, j).QuestionInfo(1).AfterQuestion = AfterQuestion.CloseDelFile
         ShikenInfo(i, j).QuestionInfo(1).AfterPara1 = "1"
         ' Taking BeforePara2 here keeps the path given to the After step identical to the one
         ' given to the Before step, so renaming the helper file needs one edit, not two.
@@ -216,10 +216,10 @@ Module Question4
         ShikenInfo(i, j).QuestionInfo(0).Point1 = 1
         ' Both instructions of this task work with 店舗別売上, but the Before and After codes are set
         ' only on QuestionInfo(0); QuestionInfo(1) gets none here.
-        ShikenInfo(i, j).QuestionInfo(0).BeforeQuestion = 102
+        ShikenInfo(i, j).QuestionInfo(0).BeforeQuestion = BeforeQuestion.CopyOpenFile
         ShikenInfo(i, j).QuestionInfo(0).BeforePara1 = SourceDir + "\店舗別売上.xlsx"
         ShikenInfo(i, j).QuestionInfo(0).BeforePara2 = GetFolderPath(5) + "\店舗別売上.xlsx"
-        ShikenInfo(i, j).QuestionInfo(0).AfterQuestion = 113
+        ShikenInfo(i, j).QuestionInfo(0).AfterQuestion = AfterQuestion.CloseDelFile
         ShikenInfo(i, j).QuestionInfo(0).AfterPara1 = "1"
         ' Unlike e04-02, this path is rebuilt instead of copied from BeforePara2, so the file name
         ' has to be kept identical in both lines by hand.
@@ -388,8 +388,8 @@ Module Question4
         ShikenInfo(i, j).QuestionInfo(0).Point1 = 1
         ' The same code, 128, is set both before and after this instruction, again with no
         ' parameters.
-        ShikenInfo(i, j).QuestionInfo(0).BeforeQuestion = 128
-        ShikenInfo(i, j).QuestionInfo(0).AfterQuestion = 128
+        ShikenInfo(i, j).QuestionInfo(0).BeforeQuestion = BeforeQuestion.DisplayCommentIndicatorOnly
+        ShikenInfo(i, j).QuestionInfo(0).AfterQuestion = AfterQuestion.RestoreCommentIndicator
         ' vbNewLine splits this text into two lines. The full-width spaces that open the second
         ' line indent it under the text after "２．", so keep them if the wording changes.
         ShikenInfo(i, j).QuestionInfo(1).Question = "２．　セルF5に、価格から会員値引額を引いた値に数量を掛けて売上金額を計算する数式を入力します。" + vbNewLine + "　　　その際、数式をセル範囲F6:F10にコピーしても正しい結果が求められるようにセル参照を指定します。"
@@ -450,10 +450,10 @@ Module Question4
         ' This helper is a Word .docx and gets the code pair 103 and 116, not the 102 and 113 used
         ' for the .xlsx helpers in e04-02 and e04-08. The parameters follow the same pattern: one
         ' path under SourceDir, one under GetFolderPath(5), with AfterPara2 equal to BeforePara2.
-        ShikenInfo(i, j).QuestionInfo(1).BeforeQuestion = 103
+        ShikenInfo(i, j).QuestionInfo(1).BeforeQuestion = BeforeQuestion.CopyOpenWordFile
         ShikenInfo(i, j).QuestionInfo(1).BeforePara1 = SourceDir + "\ハーブティーの入れ方.docx"
         ShikenInfo(i, j).QuestionInfo(1).BeforePara2 = GetFolderPath(5) + "\ハーブティーの入れ方.docx"
-        ShikenInfo(i, j).QuestionInfo(1).AfterQuestion = 116
+        ShikenInfo(i, j).QuestionInfo(1).AfterQuestion = AfterQuestion.CloseDelWordFile
         ' AfterPara1 is the string "1", not a number, in all three helper tasks of this set.
         ShikenInfo(i, j).QuestionInfo(1).AfterPara1 = "1"
         ShikenInfo(i, j).QuestionInfo(1).AfterPara2 = GetFolderPath(5) + "\ハーブティーの入れ方.docx"

@@ -108,14 +108,14 @@ Module Question5
         ' only step that writes a file. The text in BeforePara1 names 設問2 to match. BeforeQuestion
         ' and AfterQuestion are set only for this task and task 20, so every other slot keeps
         ' whatever values it already held.
-        ShikenInfo(i1, i2).QuestionInfo(1).BeforeQuestion = 130
+        ShikenInfo(i1, i2).QuestionInfo(1).BeforeQuestion = BeforeQuestion.CheckPDFAddIn
         ' BeforePara1 holds a sentence here, not a path as in task 20. How it is read depends on
         ' the BeforeQuestion code set above.
         ShikenInfo(i1, i2).QuestionInfo(1).BeforePara1 = "この問題の設問2を解答するには、PDF形式の保存に対応したアドインプログラムが必要です。"
         ' Task 3 uses the code pair 130 and 115, and task 20 uses 102 and 113, with different
         ' kinds of parameters. Keep each code together with the parameters written beside it when
         ' copying a block.
-        ShikenInfo(i1, i2).QuestionInfo(1).AfterQuestion = 115
+        ShikenInfo(i1, i2).QuestionInfo(1).AfterQuestion = AfterQuestion.CloseDelPdfXps
         ' The file name here must equal the name the instruction tells the user to save under,
         ' 支店別売上集計, plus the .pdf extension. If one is renamed without the other, the check looks
         ' for a file that a correct answer never produces.
@@ -611,10 +611,10 @@ Module Question5
         ' The instruction text says 月別集計 is already open when the task begins, so this setup step
         ' has to take effect before the user starts. It takes SourceDir as the first path and the
         ' GetFolderPath(5) folder as the second, and both paths end in the same file name.
-        ShikenInfo(i1, i2).QuestionInfo(0).BeforeQuestion = 102
+        ShikenInfo(i1, i2).QuestionInfo(0).BeforeQuestion = BeforeQuestion.CopyOpenFile
         ShikenInfo(i1, i2).QuestionInfo(0).BeforePara1 = SourceDir + "\月別集計.xlsx"
         ShikenInfo(i1, i2).QuestionInfo(0).BeforePara2 = GetFolderPath(5) + "\月別集計.xlsx"
-        ShikenInfo(i1, i2).QuestionInfo(0).AfterQuestion = 113
+        ShikenInfo(i1, i2).QuestionInfo(0).AfterQuestion = AfterQuestion.CloseDelFile
         ' AfterPara1 is the string "1", not a number, in keeping with the other Para fields, which
         ' are all strings.
         ShikenInfo(i1, i2).QuestionInfo(0).AfterPara1 = "1"
