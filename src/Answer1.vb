@@ -403,19 +403,19 @@ Module Answer1
         Q1 = True
         '
         Dim i, j As Integer
-        Dim FormartCondtion As Object
+        Dim FormatCondition As Object
         ' Every cell in D4:I21 must have a gradient data bar with automatic min and max as its
         ' first condition. A cell with no condition fails the step.
         For i = 4 To 21
             For j = 4 To 9
                 If MyApp.Worksheets(1).Cells(i, j).FormatConditions.Count <> 0 Then
-                    FormartCondtion = MyApp.Worksheets(1).Cells(i, j).FormatConditions(1)
-                    If FormartCondtion.Type <> Excel.XlFormatConditionType.xlDatabar Then Q1 = False
-                    If FormartCondtion.MinPoint.Type <> Excel.XlConditionValueTypes.xlConditionValueAutomaticMin Then Q1 = False
-                    If FormartCondtion.MaxPoint.Type <> Excel.XlConditionValueTypes.xlConditionValueAutomaticMax Then Q1 = False
-                    If FormartCondtion.BarColor.Color <> 8061142 Then Q1 = False
-                    If FormartCondtion.BarColor.TintAndShade <> 0 Then Q1 = False
-                    If FormartCondtion.BarFillType <> Excel.XlDataBarFillType.xlDataBarFillGradient Then Q1 = False
+                    FormatCondition = MyApp.Worksheets(1).Cells(i, j).FormatConditions(1)
+                    If FormatCondition.Type <> Excel.XlFormatConditionType.xlDatabar Then Q1 = False
+                    If FormatCondition.MinPoint.Type <> Excel.XlConditionValueTypes.xlConditionValueAutomaticMin Then Q1 = False
+                    If FormatCondition.MaxPoint.Type <> Excel.XlConditionValueTypes.xlConditionValueAutomaticMax Then Q1 = False
+                    If FormatCondition.BarColor.Color <> 8061142 Then Q1 = False
+                    If FormatCondition.BarColor.TintAndShade <> 0 Then Q1 = False
+                    If FormatCondition.BarFillType <> Excel.XlDataBarFillType.xlDataBarFillGradient Then Q1 = False
                 Else
                     Q1 = False
                 End If

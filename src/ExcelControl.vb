@@ -29,7 +29,7 @@ Module ExcelControl
     Private DefaultCalculation As Integer
     Private DefaultIteration As Boolean
     Private DefaultMaxIterations As Integer
-    Private DefaultRestoreEanble As Boolean
+    Private DefaultRestoreEnable As Boolean
     Private DefaultRestoreTime As Integer
     Private ErrorIndicatorColorIndex As Integer
     Private BackgroundChecking As Boolean
@@ -557,7 +557,7 @@ NextLoop:
                     End If
                     CertStore.Close()
                 Case BeforeQuestion.SaveAutoRecover '作業中のドキュメントは自動保存しない
-                    DefaultRestoreEanble = MyApp.AutoRecover.Enabled
+                    DefaultRestoreEnable = MyApp.AutoRecover.Enabled
                     DefaultRestoreTime = MyApp.AutoRecover.Time
                     MyApp.AutoRecover.Enabled = False
                     ' AutoRecover.Time is in minutes; the previous interval is saved first.
@@ -856,7 +856,7 @@ NextLoop:
                     MyApp.Workbooks(1).Signatures.ShowSignaturesPane = False
                     MyApp.Workbooks.Close()
                 Case AfterQuestion.RestoreAutoRecover '作業中のドキュメントを自動保存するかについて戻す
-                    MyApp.AutoRecover.Enabled = DefaultRestoreEanble
+                    MyApp.AutoRecover.Enabled = DefaultRestoreEnable
                     MyApp.AutoRecover.Time = DefaultRestoreTime
                 Case AfterQuestion.RestoreOfficeUIFile 'UIファイルを元に戻す
                     ' When a UI file exists, it is deleted and Excel is force-quit, with a

@@ -51,7 +51,7 @@ Module basAppFunc
 			Exit Function
 		End If
 		
-		MovieDir = SearchMovieDROMDir()
+		MovieDir = SearchMovieCDROMDir()
 		If MovieDir.Length > 5 Then
 			MovieSfnPath = MovieDir
 			SearchMovieDir = True
@@ -86,24 +86,24 @@ Module basAppFunc
 	'戻値: Path : 動画解答ファイルが存在するパス
 	'      ""   : 動画解答ファイルが存在しない
 	'備考: なし
-	Public Function SearchMovieDROMDir() As String
-        Dim Drv As New System.IO.DriveInfo("C")
+	Public Function SearchMovieCDROMDir() As String
+        Dim Drv As System.IO.DriveInfo
         Dim Drvs As System.IO.DriveInfo()
-		Dim MovieSfnPath_Renamed As String
+		Dim SfnFolder As String
 		
 		' The first ready optical or removable drive that holds the marker file wins; later drives
 		' are not checked. Drives that are not ready, such as an empty tray, are skipped.
 		Drvs = System.IO.DriveInfo.GetDrives
 		For	Each Drv In Drvs
 			If Drv.IsReady And (Drv.DriveType = System.IO.DriveType.CDRom Or Drv.DriveType = System.IO.DriveType.Removable) Then
-				MovieSfnPath_Renamed = Drv.RootDirectory.ToString() & CDROMMoviePathStr & "\" & ProductDirStr
-				If System.IO.File.Exists(MovieSfnPath_Renamed & "\" & ExcelControl.GetHelpMovieName(0, 0)) Then
-					SearchMovieDROMDir = MovieSfnPath_Renamed
+				SfnFolder = Drv.RootDirectory.ToString() & CDROMMoviePathStr & "\" & ProductDirStr
+				If System.IO.File.Exists(SfnFolder & "\" & ExcelControl.GetHelpMovieName(0, 0)) Then
+					SearchMovieCDROMDir = SfnFolder
 					Exit Function
 				End If
 			End If
 		Next Drv
-		SearchMovieDROMDir = ""
+		SearchMovieCDROMDir = ""
 		
 	End Function
 	

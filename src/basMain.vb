@@ -732,7 +732,7 @@ SaveError:
         Dim i As Short
         Dim j As Short
         Dim SetsuNo As Short
-        Dim flug As Boolean
+        Dim Found As Boolean
 
         CloseQuestion()
 
@@ -852,19 +852,19 @@ SaveError:
                                         BunruiNo = .ScoreInfo(i).ChapterNumber
                                         QuestionNo = .ScoreInfo(i).QuestionNumber
                                         Position = i
-                                        flug = True
+                                        Found = True
                                         Exit For
                                     End If
                                 End If
                             Next
                         End With
-                        If True = flug Then
+                        If True = Found Then
                             Exit For
                         End If
                     Next
                 End If
 
-                If True = flug Then
+                If True = Found Then
                     QuestionNoNow = QuestionNoNow + 1
                     Call AskQuestion()
                 Else
@@ -888,15 +888,14 @@ SaveError:
             SkillCount(i) = 0
         Next
 
-        Dim flug As Boolean
-        Dim SDr As Integer
+        Dim Retry As Boolean
+        Dim WantedSkill As Integer
         Dim Skill As Integer
         Dim stNext As Integer
-        Dim ScDr As Integer
         Dim Num As Integer
 
         Do
-            flug = False
+            Retry = False
 
             Randomize()
 
@@ -916,15 +915,15 @@ SaveError:
                 End If
             Next
 
-            SDr = Rtn + 1
+            WantedSkill = Rtn + 1
             stNext = QuestionNo
 
             ' The question list is scanned as a ring from the random start for a sub-question
-            ' whose Skill equals SDr. Coming back to the start without a match sets flug, and the
-            ' whole pick is retried.
+            ' whose Skill equals WantedSkill. Coming back to the start without a match sets Retry,
+            ' and the whole pick is retried.
             Do While stNext < 20
                 For i = 0 To ShikenInfo(Chapter, stNext).SetsumonCount - 1 '個数ループ
-                    If CInt(ShikenInfo(Chapter, stNext).QuestionInfo(i).Skill) = SDr Then
+                    If CInt(ShikenInfo(Chapter, stNext).QuestionInfo(i).Skill) = WantedSkill Then
                         QuestionNo = stNext
                         GoTo ExitLoop1
                     End If
@@ -933,7 +932,7 @@ SaveError:
                 stNext = (stNext + 1) Mod 20
 
                 If QuestionNo = stNext Then
-                    flug = True
+                    Retry = True
                     Exit Do
                 End If
             Loop
@@ -941,17 +940,16 @@ SaveError:
 ExitLoop1:
             '新たに求められたものがすでに登録されてないか
             For i = 0 To Num - 1
-                ScDr = i
-                If HistoryInfo(0).ScoreInfo(ScDr).ChapterNumber = Chapter And _
-                   HistoryInfo(0).ScoreInfo(ScDr).QuestionNumber = QuestionNo Then
-                    flug = True
+                If HistoryInfo(0).ScoreInfo(i).ChapterNumber = Chapter And _
+                   HistoryInfo(0).ScoreInfo(i).QuestionNumber = QuestionNo Then
+                    Retry = True
                     Exit For
                 ElseIf i >= Num Then
                     'エラーがらみ
                     Exit For
                 End If
             Next
-            If True = flug Then '残念賞
+            If True = Retry Then '残念賞
                 Continue Do
             End If
 

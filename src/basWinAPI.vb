@@ -47,7 +47,7 @@ Module basWinAPI
 
     Public Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpWindowName As String) As Integer
     Public Declare Function PostMessage Lib "user32" Alias "PostMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-    Public Declare Function GetLastActivePopup Lib "user32" (ByVal hwndOwnder As Integer) As Integer
+    Public Declare Function GetLastActivePopup Lib "user32" (ByVal hwndOwner As Integer) As Integer
     Public Declare Function GetSystemMetrics Lib "user32" (ByVal nIndex As Integer) As Integer
     Public Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer) As Integer
     Public Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer

@@ -100,13 +100,13 @@ Friend Class frmFinish
 		
 	End Sub
 	
-	Private Sub cmdContinue_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.MouseEnter
+	Private Sub cmdCancel_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.MouseEnter
 		
 		cmdCancel.Image = ButtonImageOver.Images.Item(3)
 		
 	End Sub
 	
-	Private Sub cmdContinue_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.MouseLeave
+	Private Sub cmdCancel_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.MouseLeave
 		
 		cmdCancel.Image = ButtonImage.Images.Item(3)
 		

@@ -347,7 +347,7 @@ Friend Class frmTotalScore
 
 	End Sub
 
-	Private Sub cmdStandardAnswer_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdStandardAnswer.Click
+	Private Sub cmdStandardAnswer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdStandardAnswer.Click
 		On Error Resume Next
 		Dim retID As Integer
 		' The context ID is chapter + 1 followed by a two-digit question + 1. For example,
