@@ -100,7 +100,7 @@ Module Answer1
         ' Ribbon and Quick Access Toolbar customizations live in Excel.officeUI under the user's
         ' local application data. If the file is absent, nothing was customized and the second
         ' step fails.
-        FilePath = GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\Microsoft\OFFICE\Excel.officeUI"
+        FilePath = OfficeUIFile
         '
         If Not FileExist(FilePath) Then
             '

@@ -70,7 +70,7 @@ Partial Module Answer3
         '------------------------------
         Q2 = False
         Dim officeUI As String
-        officeUI = GetFolderPath(CSIDL_LOCAL_APPDATA) & "\Microsoft\OFFICE\Excel.officeUI"
+        officeUI = OfficeUIFile
         If FileExist(officeUI) = False Then Exit Function
         Dim fs As System.IO.FileStream
         Dim bdata() As Byte

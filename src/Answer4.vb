@@ -144,7 +144,7 @@ Module Answer4
         Q1 = True
 
         'リボンのカスタマイズを確認
-        Dim FilePath As String = GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\Microsoft\OFFICE\Excel.officeUI"
+        Dim FilePath As String = OfficeUIFile
 
         If FileExist(FilePath) = False Then
             Q1 = False

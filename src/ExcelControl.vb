@@ -42,8 +42,8 @@ Module ExcelControl
     ''' <summary>
     ''' The Excel UI file and its backup sit side by side in the same folder.
     ''' </summary>
-    Public OfficeUIFile As String = GetFolderPath(28) & "\Microsoft\OFFICE\Excel.officeUI"
-    Public BakOfficeUIFile As String = GetFolderPath(28) & "\Microsoft\OFFICE\BakExcel.officeUI"
+    Public OfficeUIFile As String = GetFolderPath(CSIDL_LOCAL_APPDATA) & "\Microsoft\OFFICE\Excel.officeUI"
+    Public BakOfficeUIFile As String = GetFolderPath(CSIDL_LOCAL_APPDATA) & "\Microsoft\OFFICE\BakExcel.officeUI"
     ''' <summary>
     ''' Both registry keys are under version 14.0, the version CheckOfficeApp requires.
     ''' </summary>
