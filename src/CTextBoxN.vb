@@ -24,9 +24,9 @@ Friend Class CTextBoxN
         ' Empty or non-numeric text makes the arithmetic fail, so the text stays unchanged.
         On Error Resume Next
         Select Case KeyCode
-            Case 38
+            Case Keys.Up
                 TextBox.Text = TextBox.Text + 1
-            Case 40
+            Case Keys.Down
                 If TextBox.Text > 0 Then TextBox.Text = TextBox.Text - 1
         End Select
 

@@ -1052,9 +1052,8 @@ fin:
     Public Sub RestoreMinimizeAndMaximizeButtons()
         Dim winStyle As Integer
         winStyle = GetWindowLong(MyApp.Application.Hwnd, GWL_STYLE)
-        ' &H30000 is WS_MINIMIZEBOX Or WS_MAXIMIZEBOX, the bits cleared by
-        ' HideMinimizeAndMaximizeButtons.
-        winStyle = SetWindowLong(MyApp.Application.Hwnd, GWL_STYLE, &H30000 Or winStyle)
+        ' Sets the bits that HideMinimizeAndMaximizeButtons cleared.
+        winStyle = SetWindowLong(MyApp.Application.Hwnd, GWL_STYLE, WS_MINIMIZEBOX Or WS_MAXIMIZEBOX Or winStyle)
     End Sub
     '************************************内部End
 

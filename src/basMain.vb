@@ -270,7 +270,7 @@ Module basMain
 
         ' There are 11 history slots: 0 for the current session and 1 to 10 for saved results.
         ' Each slot has 21 score entries, 0 to 20.
-        For i = 0 To 10
+        For i = 0 To MAX_HISTORY
             HistoryInfo(i).Initialize()
             For j = 0 To 20
                 HistoryInfo(i).ScoreInfo(j).Initialize()
@@ -324,7 +324,7 @@ Module basMain
 
         ' Only slots 1 to 10 are read. Slot 0 is the current session and starts from its
         ' initialized state.
-        For ChapterNo = 1 To 10
+        For ChapterNo = 1 To MAX_HISTORY
             ' 過去の１０回分の成績を読み込みます。(デバッグ用 2000/3/30)
             With HistoryInfo(ChapterNo)
                 ' 受験開始日
@@ -485,7 +485,7 @@ LoadError:
         Dim Work, Work1, Work2 As String
 
         ' 成績の保存をします
-        For ChapterNo = 10 To 1 Step -1
+        For ChapterNo = MAX_HISTORY To 1 Step -1
             With HistoryInfo(ChapterNo)
                 ' 受験開始日
                 Work1 = CStr(.TestDate)
@@ -737,7 +737,7 @@ SaveError:
         CloseQuestion()
 
         Select Case HintMode
-            Case 0, 1
+            Case HintModeList.HONBAN, HintModeList.HINT
                 SkipNo = SkipNo + 1
                 ' 新しい問題
                 ' フラグがセットされている場合、スキップしてきた問題を見る
@@ -830,11 +830,11 @@ SaveError:
                 End If
 
                 Call AskQuestion()
-            Case 2
+            Case HintModeList.RETRY
                 frmTotalScore.Show()
                 frmTotalScore.Activate()
                 frmQuestion.Close()
-            Case 3
+            Case HintModeList.SKILL
                 ' Only entries after Position are searched, and only the first SetsumonCount
                 ' sub-questions of each are tested. If no entry matches, the finish form is shown.
                 If QuestionNoNow < QuestionMax - 1 Then
@@ -983,9 +983,9 @@ ExitLoop1:
 
         ' This is a rotation. The oldest slot, 10, becomes the new slot 0 and the others move up
         ' one, so 0 becomes 1 and 9 becomes 10.
-        History = HistoryInfo(10)
+        History = HistoryInfo(MAX_HISTORY)
 
-        For i As Integer = 10 To 1 Step -1
+        For i As Integer = MAX_HISTORY To 1 Step -1
             HistoryInfo(i) = HistoryInfo(i - 1)
         Next
 

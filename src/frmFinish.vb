@@ -12,9 +12,9 @@ Friend Class frmFinish
 		' Modes 2, 3 and any unknown value all show image 2; the hover handlers must keep this
 		' same index mapping.
 		Select Case HintMode
-			Case 0
+			Case HintModeList.HONBAN
 				cmdScore.Image = ButtonImage.Images.Item(0)
-			Case 1
+			Case HintModeList.HINT
 				cmdScore.Image = ButtonImage.Images.Item(1)
 			Case Else
 				cmdScore.Image = ButtonImage.Images.Item(2)
@@ -41,18 +41,18 @@ Friend Class frmFinish
 		' HintMode 0 scores and opens the results, 1 returns to the menu, 2 reopens the results
 		' and 3 opens the answer review; any other value only hides this dialog.
 		Select Case HintMode
-			Case 0
+			Case HintModeList.HONBAN
 				
 				Call CalcScore()
 				Call MoveScoreInfo()
                 frmTotalScore.HistoryIndex = 1
                 frmTotalScore.Show()
 				
-			Case 1
+			Case HintModeList.HINT
 				frmMenu.Visible = True
-			Case 2
+			Case HintModeList.RETRY
                 frmTotalScore.Show()
-			Case 3
+			Case HintModeList.SKILL
                 frmSkillAnswer.Show()
 		End Select
 		
@@ -77,9 +77,9 @@ Friend Class frmFinish
 	Private Sub cmdScore_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdScore.MouseEnter
 		
 		Select Case HintMode
-			Case 0
+			Case HintModeList.HONBAN
 				cmdScore.Image = ButtonImageOver.Images.Item(0)
-			Case 1
+			Case HintModeList.HINT
 				cmdScore.Image = ButtonImageOver.Images.Item(1)
 			Case Else
 				cmdScore.Image = ButtonImageOver.Images.Item(2)
@@ -90,9 +90,9 @@ Friend Class frmFinish
 	Private Sub cmdScore_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdScore.MouseLeave
 		
 		Select Case HintMode
-			Case 0
+			Case HintModeList.HONBAN
 				cmdScore.Image = ButtonImage.Images.Item(0)
-			Case 1
+			Case HintModeList.HINT
 				cmdScore.Image = ButtonImage.Images.Item(1)
 			Case Else
 				cmdScore.Image = ButtonImage.Images.Item(2)

@@ -63,7 +63,7 @@ Friend Class frmMenu
 			HistoryInfo(0).ScoreInfo(i).ChapterNumber = ChapterNo
 			HistoryInfo(0).ScoreInfo(i).QuestionNumber = i
 		Next
-		Call StartTest(If(chkHint.Checked, 1, 0))
+		Call StartTest(If(chkHint.Checked, HintModeList.HINT, HintModeList.HONBAN))
 	End Sub
 
 	' 試験を始める
@@ -117,7 +117,7 @@ Friend Class frmMenu
 		Call AssignQuestionsByRamdum()
 		BunruiNo = HistoryInfo(0).ScoreInfo(0).ChapterNumber
 		QuestionNo = HistoryInfo(0).ScoreInfo(0).QuestionNumber
-		Call StartTest(If(chkHint.Checked, 1, 0))
+		Call StartTest(If(chkHint.Checked, HintModeList.HINT, HintModeList.HONBAN))
 	End Sub
 
 	' 技能別学習: ランダムな問題のうち、選んだ技能を含む問題を順に出題する
@@ -141,7 +141,7 @@ Friend Class frmMenu
 		Next
 		BunruiNo = HistoryInfo(0).ScoreInfo(Position).ChapterNumber
 		QuestionNo = HistoryInfo(0).ScoreInfo(Position).QuestionNumber
-		Call StartTest(3)
+		Call StartTest(HintModeList.SKILL)
 	End Sub
 
 	' 過去の成績

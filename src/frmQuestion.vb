@@ -27,14 +27,14 @@ Friend Class frmQuestion
 	' 問題を表示し、残り時間を数える
 	Public Sub Question_Start()
 		Select Case HintMode
-			Case 2
+			Case HintModeList.RETRY
 				lblQuestionNo.Text = "問題 " & (QuestionNoNow + 1)
-			Case 3
+			Case HintModeList.SKILL
 				lblQuestionNo.Text = "問題 " & (QuestionNoNow + 1) & " / " & QuestionMax
 			Case Else
 				lblQuestionNo.Text = "問題 " & (QuestionNoNow + 1) & " / " & CourceQuestionNum(BunruiNo)
 		End Select
-		cmdHint.Visible = (HintMode = 1)
+		cmdHint.Visible = (HintMode = HintModeList.HINT)
 		Call DispRemainTime()
 		Me.Show()
 		Me.Activate()

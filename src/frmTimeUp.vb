@@ -29,12 +29,12 @@ Friend Class frmTimeUp
 		' Every HintMode, including values not listed, still goes on to close the spreadsheet and
 		' hide this form.
 		Select Case HintMode
-			Case 0
+			Case HintModeList.HONBAN
 				If CancelSaitenFlag = True Then
 					HistoryInfo(0).TotalTime = CDate("00:00:00")
 				Else
 					'所要時間をタイムアップ時間(50分)に設定します。
-					HistoryInfo(0).TotalTime = CDate("00:50:00")
+					HistoryInfo(0).TotalTime = CDate(REMAIN_TIME)
 				End If
 				'問題の解答済化
 				HistoryInfo(0).ScoreInfo(QuestionNoNow).Correct = False
@@ -53,13 +53,13 @@ Friend Class frmTimeUp
 				frmTotalScore.HistoryIndex = 1
 				'結果表示
 				frmTotalScore.Show()
-			Case 1
+			Case HintModeList.HINT
 				frmMenu.Visible = True
-			Case 2
+			Case HintModeList.RETRY
 				'結果表示
 				frmTotalScore.HistoryIndex = 0
 				frmTotalScore.Show()
-			Case 3
+			Case HintModeList.SKILL
 				'解答表示
 				frmSkillAnswer.HistoryIndex = 0
 				frmSkillAnswer.Show()

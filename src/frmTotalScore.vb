@@ -152,9 +152,9 @@ Friend Class frmTotalScore
 		' SelectPoint has already been scaled to 1000. For example, 600 earned out of 800 possible
 		' becomes 750, which passes.
 		If (SelectPoint >= 750) Then
-			lblHantei.Text = "合格おめでとうございます。"
+			lblHantei.Text = GOUKAKU_COMMENT
 		Else
-			lblHantei.Text = "不合格です。次回がんばってください。"
+			lblHantei.Text = FUGOUKAKU_COMMENT
 		End If
 		imgScoreBar.Left = BARAREA_LEFT
 
@@ -266,7 +266,7 @@ Friend Class frmTotalScore
 		ptx = ME2.X
 		pty = ME2.Y
 
-		If (pty >= AREA_TOP And pty <= AREA_TOP + 29) Then
+		If (pty >= AREA_TOP And pty <= AREA_TOP + AREA_HEIGHT) Then
 			If (ptx < AREA_LEFT Or ptx > AREA_LEFT + AREA_WIDTH) Then
 				Exit Sub
 			End If
@@ -338,7 +338,7 @@ Friend Class frmTotalScore
 		' The form is hidden before AskQuestion so the retried question runs on its own.
 		Me.Visible = False
 
-		HintMode = 2
+		HintMode = HintModeList.RETRY
 		RandumFlag = False
 
 		Call AskQuestion()
@@ -352,7 +352,7 @@ Friend Class frmTotalScore
 		Dim retID As Integer
 		' The context ID is chapter + 1 followed by a two-digit question + 1. For example,
 		' BunruiNo 2 and QuestionNo 4 give "305".
-		retID = Show_HTMLHelp_ConTextID(Me.Handle.ToInt32, InstallDir & "標準解答.CHM", BunruiNo + 1 & VB6.Format(QuestionNo + 1, "00"))
+		retID = Show_HTMLHelp_ConTextID(Me.Handle.ToInt32, InstallDir & STANDARD_ANSWER, BunruiNo + 1 & VB6.Format(QuestionNo + 1, "00"))
 		' A return value of 0 is treated as failure to open the help.
 		If (retID = 0) Then
 			MsgBox("標準解答画面を開けませんでした。", MsgBoxStyle.Critical, My.Application.Info.Title)
