@@ -343,12 +343,6 @@ NextLoop:
     Public Sub ActivateQuestion()
         On Error Resume Next
 
-        Dim SrcDir As String
-
-        '＊＊お約束＊＊
-        SrcDir = SourceDir
-
-
         If IsDBNull(MyApp.Application._Default) Or MyApp.Application Is Nothing Then
             SetMyApplication()
         End If
@@ -373,9 +367,9 @@ NextLoop:
         If QuestionFileName <> "" Then
 
             'ファイルが存在するなら、ドキュメントフォルダにコピーする
-            If FileExist(SrcDir + QuestionFileName) Then
+            If FileExist(SourceDir + QuestionFileName) Then
                 'とりあえずコピー
-                FileCopy(SrcDir & QuestionFileName, GetFolderPath(5) + "\" + QuestionFileName)
+                FileCopy(SourceDir & QuestionFileName, GetFolderPath(5) + "\" + QuestionFileName)
                 ' Clears a read-only attribute carried over from the source, so the copy can be
                 ' edited, saved and later deleted.
                 SetAttr(GetFolderPath(5) + "\" + QuestionFileName, vbNormal)
@@ -1071,8 +1065,7 @@ fin:
     '*OUT: 不要
     '************************************
     Public Sub Unhook()
-        Dim tmp As Integer
-        tmp = SetWindowLong(gHW, GWL_WNDPROC, lpPrevWndProc)
+        SetWindowLong(gHW, GWL_WNDPROC, lpPrevWndProc)
     End Sub
 
     '************************************

@@ -18,8 +18,6 @@ Module basAppFunc
 		Else
 			SupportMovie = False
 		End If
-		
-		SupportMovie = SupportMovie
 	End Function
 	
 	'クラス:

@@ -125,7 +125,6 @@ Module basMain
     Function CheckQuestion(Optional ByVal ForceCorrect As Boolean = False) As Boolean
         On Error Resume Next
 
-        Dim iSetsumon As Short
         Dim Result As Boolean
         Dim Cnt As Short
 
@@ -175,21 +174,15 @@ Module basMain
             Result = True
         End If
 
-        Dim IntCurrentHistory As Integer
-        Dim IntCurrentQuestion As Integer
-
         ' The result always goes to history slot 0, the current session. It is indexed by position
         ' in the session (QuestionNoNow), not by QuestionNo.
-        IntCurrentHistory = 0
-        IntCurrentQuestion = QuestionNoNow
-
         ' 結果の保存
-        HistoryInfo(IntCurrentHistory).ScoreInfo(IntCurrentQuestion).Correct = Result
-        HistoryInfo(IntCurrentHistory).ScoreInfo(IntCurrentQuestion).DateTime = VB.Now
-        HistoryInfo(IntCurrentHistory).ScoreInfo(IntCurrentQuestion).Setsumon(0) = Q1
-        HistoryInfo(IntCurrentHistory).ScoreInfo(IntCurrentQuestion).Setsumon(1) = Q2
-        HistoryInfo(IntCurrentHistory).ScoreInfo(IntCurrentQuestion).Setsumon(2) = Q3
-        HistoryInfo(IntCurrentHistory).ScoreInfo(IntCurrentQuestion).Setsumon(3) = Q4
+        HistoryInfo(0).ScoreInfo(QuestionNoNow).Correct = Result
+        HistoryInfo(0).ScoreInfo(QuestionNoNow).DateTime = VB.Now
+        HistoryInfo(0).ScoreInfo(QuestionNoNow).Setsumon(0) = Q1
+        HistoryInfo(0).ScoreInfo(QuestionNoNow).Setsumon(1) = Q2
+        HistoryInfo(0).ScoreInfo(QuestionNoNow).Setsumon(2) = Q3
+        HistoryInfo(0).ScoreInfo(QuestionNoNow).Setsumon(3) = Q4
 
         Call CalcTotal()
 
@@ -215,7 +208,6 @@ Module basMain
 
         On Error Resume Next
 
-        Dim hWndChild As Integer
         Dim hWndLastPopup As Integer
         Dim hWnd As Integer
         Dim i As Integer
@@ -292,7 +284,6 @@ Module basMain
         Dim AddrCnt As Short
 
         Dim Count As Short
-        Dim Token As String
         Dim Result() As String
         Dim Work As String
 
@@ -645,8 +636,6 @@ SaveError:
 
     Sub AskQuestion()
         On Error Resume Next
-
-        Dim str1 As String
 
         Call AssignAskString()
 

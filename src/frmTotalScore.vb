@@ -254,11 +254,6 @@ Friend Class frmTotalScore
 		On Error Resume Next
 		Dim ptx, pty As Integer
 
-		Dim mePosX, mePosY As Integer
-
-		mePosX = sender.MousePosition.X
-		mePosY = sender.MousePosition.Y
-
 		Dim ME2 As MouseEventArgs
 		' Image1 sits at 0,0, so its click coordinates match the form coordinates used by the area
 		' constants.
