@@ -984,7 +984,7 @@ ExitLoop1:
 
     Sub CalcScore()
 
-        Dim i, SCount, SSCount, k, j As Short
+        Dim i, SCount, SSCount As Short
         Dim TotalScore As Short
         Dim TMAX As Short
         Dim SMAX(8), SCOR1(8), SMAX2(8), SCOR12(8) As Integer

@@ -187,11 +187,9 @@ Friend Class frmTotalScore
 		Dim k As Short
 		Dim cpImageX, cpImageY As Integer
 
-		Dim yesnoCount As Short
 		Dim midX As Integer
 
 		Counter = 0
-		yesnoCount = 0
 		For j = 0 To 19
 			For k = LBound(HistoryInfo(HistoryIndex).ScoreInfo(j).Setsumon) To UBound(HistoryInfo(HistoryIndex).ScoreInfo(j).Setsumon)
 				' j / 4 is a fractional division, so the column step narrows a little. For
@@ -224,27 +222,25 @@ Friend Class frmTotalScore
 			Next 'k番目の設問（1〜5）をひとつずつ見て、「○」か「×」かを調べていく
 
 			'チェックマーク
-			imgCheckYesArray(yesnoCount).Visible = False
-			imgCheckYesArray(yesnoCount).BringToFront()
+			imgCheckYesArray(j).Visible = False
+			imgCheckYesArray(j).BringToFront()
 			' midX holds the x of this question's last slot. The check mark sits 3 px to its
 			' right.
-			imgCheckYesArray(yesnoCount).Left = midX + 3
-			imgCheckYesArray(yesnoCount).Top = MARKAREA_TOP
+			imgCheckYesArray(j).Left = midX + 3
+			imgCheckYesArray(j).Top = MARKAREA_TOP
 
-			imgCheckYesArray(yesnoCount).Enabled = False
-			imgCheckNoArray(yesnoCount).Visible = False
-			imgCheckNoArray(yesnoCount).BringToFront()
-			imgCheckNoArray(yesnoCount).Left = midX + 3
-			imgCheckNoArray(yesnoCount).Top = MARKAREA_TOP
+			imgCheckYesArray(j).Enabled = False
+			imgCheckNoArray(j).Visible = False
+			imgCheckNoArray(j).BringToFront()
+			imgCheckNoArray(j).Left = midX + 3
+			imgCheckNoArray(j).Top = MARKAREA_TOP
 
-			imgCheckNoArray(yesnoCount).Enabled = False
+			imgCheckNoArray(j).Enabled = False
 			If (HistoryInfo(HistoryIndex).ScoreInfo(j).Mark > 0) Then
-				imgCheckYesArray(yesnoCount).Visible = True
+				imgCheckYesArray(j).Visible = True
 			Else
-				imgCheckNoArray(yesnoCount).Visible = True
+				imgCheckNoArray(j).Visible = True
 			End If
-
-			yesnoCount = yesnoCount + 1
 
 		Next 'ひとつの問題（問題1）に「○、×」を表示し終えたので、次の問題へ
 
